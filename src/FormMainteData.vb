@@ -24,7 +24,7 @@ Public Class FormMainteData
         m_TestDataTable = New DataTable
 
         Try
-            m_TestDataTable = GetEmptyDataTable()
+            m_TestDataTable = ModuleTestDataManager.GetEmptyDataTable()
 
             ' Only the designer's columns are shown. Each DataPropertyName must equal a column
             ' name in the table from GetEmptyDataTable, or that grid column stays blank.
