@@ -24,8 +24,8 @@ Public Class FormFileManage
     Private m_SavePath As String = ""
     ''' <summary>
     ''' This is True after a confirmed deletion that has not yet been written. It is lowered by a
-    ''' successful save or by deleting the file, and it is checked before another file is opened and
-    ''' when the form closes.
+    ''' successful save, by deleting the file or by loading another file, and it is checked before
+    ''' another file is opened and when the form closes.
     ''' </summary>
     Private m_DeleteFlag As Boolean = False
 
@@ -43,9 +43,6 @@ Public Class FormFileManage
 
         ' データグリッドビューに試験データテーブルをセット
         TestDataDataGridView.AutoGenerateColumns = False
-        ' AutoGenerateColumns must be False before DataSource is set, or the grid would add a
-        ' column for every table column beside the designer's ten.
-        TestDataDataGridView.DataSource = m_TestDataTable
 
         ' テーブルバインド設定
         TestDataDataGridView.Columns("select_column").DataPropertyName = "選択"
@@ -60,6 +57,9 @@ Public Class FormFileManage
         TestDataDataGridView.Columns("tt_column").DataPropertyName = "試験種別"
         TestDataDataGridView.Columns("userid_column").DataPropertyName = "担当者ID"
         TestDataDataGridView.Columns("user_column").DataPropertyName = "試験担当者"
+        ' AutoGenerateColumns must be False before DataSource is set, or the grid would add a
+        ' column for every table column beside the designer's ten.
+        TestDataDataGridView.DataSource = m_TestDataTable
 
     End Sub
 
@@ -181,6 +181,15 @@ Public Class FormFileManage
         ' ones. Merge copies the rows into the bound table instead of swapping tables.
         m_TestDataTable.Merge(tempTestDataTable)
 
+        ' 保存パスとして保持
+        m_SavePath = path
+
+        ' ファイル名をラベルに表示
+        FileNameLabel.Text = IO.Path.GetFileNameWithoutExtension(m_SavePath)
+
+        ' The new file has no deletions yet.
+        m_DeleteFlag = False
+
     End Sub
 
     '/********************************************************************************/
@@ -229,18 +238,12 @@ Public Class FormFileManage
         ' 存在しないパスが指定されたとき警告を表示する
         referDialog.CheckPathExists = True
 
-        ' m_SavePath and the label change only when a file is confirmed. Cancelling leaves the
-        ' current file and rows as they were.
+        ' m_SavePath and the label change only when a file is confirmed and loaded. Cancelling
+        ' leaves the current file and rows as they were.
         If referDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-            ' 保存パスとして保持
-            m_SavePath = referDialog.FileName
-
-            ' ファイル名をラベルに表示
-            FileNameLabel.Text = Path.GetFileNameWithoutExtension(m_SavePath)
-
             ' 試験データファイルを読み込む
-            LoadTestData(m_SavePath)
+            LoadTestData(referDialog.FileName)
 
         End If
 

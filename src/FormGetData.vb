@@ -19,7 +19,6 @@ Public Class FormGetData
         ' Only the nine designer columns are shown. Each DataPropertyName must match a column name
         ' in the table from GetEmptyDataTable.
         TestDataDataGridView.AutoGenerateColumns = False
-        TestDataDataGridView.DataSource = m_TestDataTable
         TestDataDataGridView.Columns("select_column").DataPropertyName = "選択"
         TestDataDataGridView.Columns("result_column").DataPropertyName = "機器判定"
         TestDataDataGridView.Columns("time_column").DataPropertyName = "試験開始日"
@@ -29,6 +28,7 @@ Public Class FormGetData
         TestDataDataGridView.Columns("tt_column").DataPropertyName = "試験種別"
         TestDataDataGridView.Columns("userid_column").DataPropertyName = "担当者ID"
         TestDataDataGridView.Columns("user_column").DataPropertyName = "試験担当者"
+        TestDataDataGridView.DataSource = m_TestDataTable
 
 
     End Sub

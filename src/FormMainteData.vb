@@ -29,7 +29,6 @@ Public Class FormMainteData
             ' Only the designer's columns are shown. Each DataPropertyName must equal a column
             ' name in the table from GetEmptyDataTable, or that grid column stays blank.
             TestDataDataGridView.AutoGenerateColumns = False
-            TestDataDataGridView.DataSource = m_TestDataTable
 
             TestDataDataGridView.Columns("select_column").DataPropertyName = "選択"
             TestDataDataGridView.Columns("result_column").DataPropertyName = "機器判定"
@@ -40,6 +39,7 @@ Public Class FormMainteData
             TestDataDataGridView.Columns("tt_column").DataPropertyName = "試験種別"
             TestDataDataGridView.Columns("userid_column").DataPropertyName = "担当者ID"
             TestDataDataGridView.Columns("user_column").DataPropertyName = "試験担当者"
+            TestDataDataGridView.DataSource = m_TestDataTable
 
         Catch
 
