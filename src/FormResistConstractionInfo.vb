@@ -348,29 +348,15 @@ Public Class FormResistConstractionInfo
                 select_rows(0)("試験会社") = Me.TestCompanyTextBox.Text
                 select_rows(0)("試験会社責任者") = Me.TestChiefTextBox.Text
 
-                ' A rename in EDIT mode creates a folder under the new name and copies only
-                ' 帳票設定マスタ.mdf into it. The folder under the old name is left in place. If the copy
-                ' fails, default settings are written instead.
+                ' A rename moves the project's folder, with its report settings and saved report
+                ' files, under the new name, as a later rename (EDIT2) does.
                 If m_SelectConstractionName <> Me.ConstNameTextBox.Text Then
                     Dim source_folder_name As String = ModuleSystemSetting.ReportDataDir & m_SelectConstractionName
                     Dim new_folder_name As String = ModuleSystemSetting.ReportDataDir & Me.ConstNameTextBox.Text
                     Try
-                        My.Computer.FileSystem.CreateDirectory(new_folder_name)
-                        Try
-                            My.Computer.FileSystem.CopyFile(source_folder_name & "\帳票設定マスタ.mdf", new_folder_name & "\帳票設定マスタ.mdf")
-                        Catch
-                            MessageBox.Show("帳票設定ファイルのコピーに失敗しました。" & vbCrLf &
-                                            "デフォルトの帳票設定ファイルを作成します。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                            Try
-                                Dim ds As DataSet = ModuleMasterDataManage.GetDefaultReportSetting()
-                                ModuleMasterDataManage.UpdateReportSetting(Me.ConstNameTextBox.Text, ds)
-                            Catch
-                                MessageBox.Show("デフォルトの帳票設定ファイルの作成に失敗しました。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                                Exit Sub
-                            End Try
-                        End Try
+                        My.Computer.FileSystem.MoveDirectory(source_folder_name, new_folder_name)
                     Catch
-                        MessageBox.Show("工事情報フォルダの作成に失敗しました。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        MessageBox.Show("工事情報フォルダの変更に失敗しました。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     End Try
                 End If

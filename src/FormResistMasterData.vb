@@ -83,43 +83,96 @@ Public Class FormResistMasterData
 
         ' 担当者マスタテーブル設定
         UserIDDataGridView.AutoGenerateColumns = False
-        UserIDDataGridView.DataSource = m_UserIdTable
         UserIDDataGridView.Columns("ui_id_column").DataPropertyName = "ID"
         UserIDDataGridView.Columns("ui_name_column").DataPropertyName = "名前"
+        UserIDDataGridView.DataSource = m_UserIdTable
 
         ' 棟・工区マスタテーブル設定
         BuildingTypeDataGridView.AutoGenerateColumns = False
-        BuildingTypeDataGridView.DataSource = m_BuildingTypeTable
         BuildingTypeDataGridView.Columns("bt_kwd_column").DataPropertyName = "キーワード"
         BuildingTypeDataGridView.Columns("bt_name_column").DataPropertyName = "名称"
+        BuildingTypeDataGridView.DataSource = m_BuildingTypeTable
 
         ' 室・系統データテーブル設定
         RoomTypeDataGridView.AutoGenerateColumns = False
-        RoomTypeDataGridView.DataSource = m_RoomTypeTable
         RoomTypeDataGridView.Columns("rt_kwd_column").DataPropertyName = "キーワード"
         RoomTypeDataGridView.Columns("rt_name_column").DataPropertyName = "名称"
+        RoomTypeDataGridView.DataSource = m_RoomTypeTable
 
         ' 配管用途データテーブル設定
         PipeUseDataGridView.AutoGenerateColumns = False
-        PipeUseDataGridView.DataSource = m_PipeUseTable
         PipeUseDataGridView.Columns("pu_kwd_column").DataPropertyName = "キーワード"
         PipeUseDataGridView.Columns("pu_name_column").DataPropertyName = "名称"
+        PipeUseDataGridView.DataSource = m_PipeUseTable
 
         ' 配管材料データテーブル設定
         PipeMaterialDataGridView.AutoGenerateColumns = False
-        PipeMaterialDataGridView.DataSource = m_PipeMaterialTable
         PipeMaterialDataGridView.Columns("pm_name_column").DataPropertyName = "名称"
+        PipeMaterialDataGridView.DataSource = m_PipeMaterialTable
 
         ' 接合種別データテーブル設定
         ConnectTypeDataGridView.AutoGenerateColumns = False
-        ConnectTypeDataGridView.DataSource = m_ConnectTypeTable
         ConnectTypeDataGridView.Columns("ct_name_column").DataPropertyName = "名称"
+        ConnectTypeDataGridView.DataSource = m_ConnectTypeTable
 
         ' 工事情報データテーブル設定
         ConstractionInfoDataGridView.AutoGenerateColumns = False
-        ConstractionInfoDataGridView.DataSource = m_ConstractionInfoTable
         ConstractionInfoDataGridView.Columns("ci_name_column").DataPropertyName = "工事名称"
+        ConstractionInfoDataGridView.DataSource = m_ConstractionInfoTable
 
+        For Each grid As DataGridView In EditableGrids
+            grid.AllowUserToAddRows = False
+        Next
+        AddHandler Application.Idle, AddressOf KeepEmptyRow
+    End Sub
+
+    ''' <summary>
+    ''' The grids whose rows are typed in. Mono's grid cannot add a row to a bound table through its
+    ''' own new row, so each of these keeps an empty table row at its end in that place instead.
+    ''' </summary>
+    Private ReadOnly Property EditableGrids() As DataGridView()
+        Get
+            Return {UserIDDataGridView, BuildingTypeDataGridView, RoomTypeDataGridView, PipeUseDataGridView, PipeMaterialDataGridView, ConnectTypeDataGridView}
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Keeps one empty row, at the end of each editable grid's table.
+    ''' </summary>
+    Private Sub KeepEmptyRow(ByVal sender As Object, ByVal e As EventArgs)
+        For Each grid As DataGridView In EditableGrids
+            If grid.IsCurrentCellInEditMode Then
+                Continue For
+            End If
+            Dim table As DataTable = grid.DataSource
+            For Each row As DataRow In table.Select()
+                If IsEmptyRow(row) AndAlso row IsNot table.Rows(table.Rows.Count - 1) Then
+                    table.Rows.Remove(row)
+                End If
+            Next
+            If table.Rows.Count = 0 OrElse Not IsEmptyRow(table.Rows(table.Rows.Count - 1)) Then
+                table.Rows.Add(table.NewRow())
+            End If
+        Next
+    End Sub
+
+    Private Sub FormResistMasterData_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler Application.Idle, AddressOf KeepEmptyRow
+    End Sub
+
+    Private Function IsEmptyRow(ByVal row As DataRow) As Boolean
+        Return row.ItemArray.All(Function(value) IsDBNull(value))
+    End Function
+
+    ''' <summary>
+    ''' Drops the empty rows, which are no master data.
+    ''' </summary>
+    Private Sub DropEmptyRows(ByVal table As DataTable)
+        For Each row As DataRow In table.Select()
+            If IsEmptyRow(row) Then
+                table.Rows.Remove(row)
+            End If
+        Next
     End Sub
 
     Private Sub UserIdSaveButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UserIdSaveButton.Click
@@ -154,6 +207,7 @@ Public Class FormResistMasterData
             Exit Sub
         End If
 
+        DropEmptyRows(m_UserIdTable)
         ' テーブル内容を保存する
         ModuleMasterDataManage.UpdateUserIdMaster(m_UserIdTable)
 
@@ -190,6 +244,7 @@ Public Class FormResistMasterData
             Exit Sub
         End If
 
+        DropEmptyRows(m_BuildingTypeTable)
         ' キーワードの重複確認は既に行っている
 
         ' 固定行を除去したデータテーブルを作成する
@@ -237,6 +292,7 @@ Public Class FormResistMasterData
             Exit Sub
         End If
 
+        DropEmptyRows(m_RoomTypeTable)
         ' キーワードの重複確認は既に行っている
 
         ' 固定行を除去したデータテーブルを作成する
@@ -284,6 +340,7 @@ Public Class FormResistMasterData
             Exit Sub
         End If
 
+        DropEmptyRows(m_PipeUseTable)
         ' キーワードの重複確認は既に行っている
 
         ' 固定行を除去したデータテーブルを作成する
@@ -333,6 +390,7 @@ Public Class FormResistMasterData
             Exit Sub
         End If
 
+        DropEmptyRows(m_PipeMaterialTable)
         ' 重複確認は既に行われている
 
         ' テーブル内容を保存する
@@ -373,6 +431,7 @@ Public Class FormResistMasterData
             Exit Sub
         End If
 
+        DropEmptyRows(m_ConnectTypeTable)
         ' 重複確認は既に行われている
 
         ' テーブル内容を保存する
@@ -396,8 +455,8 @@ Public Class FormResistMasterData
 
         ' 工事情報データテーブル設定
         ConstractionInfoDataGridView.AutoGenerateColumns = False
-        ConstractionInfoDataGridView.DataSource = m_ConstractionInfoTable
         ConstractionInfoDataGridView.Columns("ci_name_column").DataPropertyName = "工事名称"
+        ConstractionInfoDataGridView.DataSource = m_ConstractionInfoTable
 
     End Sub
     Private Sub ConstractionInfoAddButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConstractionInfoAddButton.Click
@@ -762,6 +821,16 @@ Public Class FormResistMasterData
         dv.ImeMode = Windows.Forms.ImeMode.Hiragana
     End Sub
     ''' <summary>
+    ''' The value of the cell being edited, from before the edit. Mono's CancelEdit no longer undoes
+    ''' a value already written to the table, so the checks in CellEndEdit put this back after it.
+    ''' </summary>
+    Private m_ValueBeforeEdit As Object
+
+    Private Sub DataGridView_CellBeginEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles UserIDDataGridView.CellBeginEdit, BuildingTypeDataGridView.CellBeginEdit, RoomTypeDataGridView.CellBeginEdit, PipeUseDataGridView.CellBeginEdit, PipeMaterialDataGridView.CellBeginEdit, ConnectTypeDataGridView.CellBeginEdit
+        m_ValueBeforeEdit = CType(sender, DataGridView).Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+    End Sub
+
+    ''' <summary>
     ''' Only the ID column is checked for duplicates; names may repeat.
     ''' </summary>
     Private Sub UserIDDataGridView_CellEndEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles UserIDDataGridView.CellEndEdit
@@ -790,11 +859,13 @@ Public Class FormResistMasterData
                 If check_exist Then
                     MessageBox.Show("担当者ID[" & idstring & "]は既に登録されています。")
                     UserIDDataGridView.CancelEdit()
+                    UserIDDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = m_ValueBeforeEdit
                 End If
 
             Else
                 MessageBox.Show("担当者IDは必ず設定して下さい。")
                 UserIDDataGridView.CancelEdit()
+                UserIDDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = m_ValueBeforeEdit
             End If
         End If
     End Sub
@@ -813,6 +884,7 @@ Public Class FormResistMasterData
                 If regex.IsMatch(keyword) = False Then
                     MessageBox.Show("キーワードには半角英数カナのみ入力可能です。")
                     dv.CancelEdit()
+                    dv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = m_ValueBeforeEdit
                     Exit Sub
                 End If
 
@@ -840,11 +912,13 @@ Public Class FormResistMasterData
                 If check_exist Then
                     MessageBox.Show("キーワード[" & keyword & "]は既に登録されています。")
                     dv.CancelEdit()
+                    dv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = m_ValueBeforeEdit
                 End If
 
             Else
                 MessageBox.Show("キーワードは必ず設定して下さい。")
                 dv.CancelEdit()
+                dv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = m_ValueBeforeEdit
             End If
         End If
     End Sub
@@ -883,6 +957,7 @@ Public Class FormResistMasterData
                 If check_exist Then
                     MessageBox.Show("名称[" & namestring & "]は既に登録されています。")
                     dv.CancelEdit()
+                    dv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = m_ValueBeforeEdit
                 End If
             End If
         End If
@@ -969,6 +1044,7 @@ Public Class FormResistMasterData
     ''' </summary>
     Private Function IsEqualDataTable(ByRef table1 As DataTable, ByRef table2 As DataTable) As Boolean
         ' データ内容が等しかったらTrue
+        DropEmptyRows(table2)
 
         ' Table内の行数列数が一致しない場合は変更があったことを表すのでFalseを返す
         If table1.Rows.Count <> table2.Rows.Count Then

@@ -48,9 +48,9 @@ Public Class FormResistReportSetting
 
         '帳票タイトル表示
         TitleDataGridView.AutoGenerateColumns = False
-        TitleDataGridView.DataSource = ReportTitleTable
         TitleDataGridView.Columns("title_select_column").DataPropertyName = "選択"
         TitleDataGridView.Columns("title_name_column").DataPropertyName = "タイトル"
+        TitleDataGridView.DataSource = ReportTitleTable
 
         '備考テーブル取得
         Dim ReportNoteTable As New DataTable
@@ -106,8 +106,8 @@ Public Class FormResistReportSetting
         Try
             PipeMaterialMasterTable = GetPipeMateialMaster()
             PipeMaterialDataGridView.AutoGenerateColumns = False
-            PipeMaterialDataGridView.DataSource = PipeMaterialMasterTable
             PipeMaterialDataGridView.Columns("pm_name_column").DataPropertyName = "名称"
+            PipeMaterialDataGridView.DataSource = PipeMaterialMasterTable
         Catch
             '取得できないときは何もしない。
         End Try
@@ -117,8 +117,8 @@ Public Class FormResistReportSetting
         Try
             ConnectTypeMasterTable = GetConnectTypeMaster()
             ConnectTypeDataGridView.AutoGenerateColumns = False
-            ConnectTypeDataGridView.DataSource = ConnectTypeMasterTable
             ConnectTypeDataGridView.Columns("ct_name_column").DataPropertyName = "名称"
+            ConnectTypeDataGridView.DataSource = ConnectTypeMasterTable
         Catch
             '取得できない時は何もしない。
         End Try
@@ -151,6 +151,12 @@ Public Class FormResistReportSetting
     '個々の配管用途に設定されている配管材料を表示
     Private Sub UpdatePipeMaterialDataGridView(ByVal pipe_use As String)
         '全ての行に対して、引数で指定された配管用途の場合の設定状況を表示する。（とりあえず指定された配管用途に対して選択されているかどうかを表示）
+        ' The first material row becomes the grid's current row before its check marks change, so
+        ' that RowEnter, raised now, writes back the previous use's settings unchanged, and so that
+        ' clicking any other row afterwards raises RowEnter again.
+        If PipeMaterialDataGridView.RowCount > 0 Then
+            PipeMaterialDataGridView.CurrentCell = PipeMaterialDataGridView.Rows(0).Cells("pm_name_column")
+        End If
 
         Dim RowCount As Integer = PipeMaterialDataGridView.RowCount
         For i As Integer = 0 To RowCount - 1

@@ -844,10 +844,10 @@ Module ModuleMasterDataManage
         Dim t_connect_type As DataTable = GetFixedConnectTypeMaster()
 
         '工事毎にレポート設定前購入
-        Dim bbb() As String = System.IO.Directory.GetDirectories(ModuleSystemSetting.ReportDataDir)
+        Dim bbb() As String = If(System.IO.Directory.Exists(ModuleSystemSetting.ReportDataDir), System.IO.Directory.GetDirectories(ModuleSystemSetting.ReportDataDir), New String() {})
         For Each path As String In bbb
 
-            Dim const_name As String = System.IO.Path.GetFileNameWithoutExtension(path)
+            Dim const_name As String = System.IO.Path.GetFileName(path)
             Dim ds As DataSet = GetReportSetting(const_name)
 
             '固定項目
@@ -893,10 +893,10 @@ Module ModuleMasterDataManage
         Dim t_connect_type As DataTable = GetFixedConnectTypeMaster()
 
         '工事毎にレポート設定前購入
-        Dim bbb() As String = System.IO.Directory.GetDirectories(ModuleSystemSetting.ReportDataDir)
+        Dim bbb() As String = If(System.IO.Directory.Exists(ModuleSystemSetting.ReportDataDir), System.IO.Directory.GetDirectories(ModuleSystemSetting.ReportDataDir), New String() {})
         For Each path As String In bbb
 
-            Dim const_name As String = System.IO.Path.GetFileNameWithoutExtension(path)
+            Dim const_name As String = System.IO.Path.GetFileName(path)
             Dim ds As DataSet = GetReportSetting(const_name)
 
             '普通項目
