@@ -1,0 +1,96 @@
+Imports System.IO
+
+Public Class MasterDataTests
+
+    <Fact>
+    Public Sub SavedMasterRowsAreReadBackAtTheNextStart()
+        StartProgram()
+        Dim users As DataTable = ModuleMasterDataManage.GetUserIdMaster()
+        users.Rows.Add("M001", "Master")
+        Assert.True(ModuleMasterDataManage.UpdateUserIdMaster(users))
+        Dim buildings As DataTable = ModuleMasterDataManage.GetBuildingTypeMaster()
+        buildings.Rows.Add(DBNull.Value, "MT", "Mtou")
+        For Each row As DataRow In buildings.Select("キーワード='固定'")
+            buildings.Rows.Remove(row)
+        Next
+        Assert.True(ModuleMasterDataManage.UpdateBuildingTypeMaster(buildings))
+
+        StartProgram()
+        Dim name As String = ""
+        Assert.True(ModuleMasterDataManage.FindUserName("M001", name))
+        Assert.Equal("Master", name)
+        Assert.True(ModuleMasterDataManage.FindBuildingTypeNameByKeyword("MT", name))
+        Assert.Equal("Mtou", name)
+    End Sub
+
+    <Fact>
+    Public Sub TheKeywordListsHoldTheFixedRowsBeforeTheSavedOnes()
+        StartProgram()
+        Dim pipeUses As DataTable = ModuleMasterDataManage.GetPipeUseMaster()
+        Dim saved As Integer = pipeUses.Select("キーワード<>'固定'").Length
+        Assert.Equal(21, pipeUses.Rows.Count - saved)
+        Assert.Equal("給水", pipeUses.Rows(0)("名称"))
+        Dim name As String = ""
+        Assert.True(ModuleMasterDataManage.FindPipeUseNameByNo(20, name))
+        Assert.Equal("空調ドレン", name)
+        Assert.False(ModuleMasterDataManage.FindPipeUseNameByKeyword("固定", name))
+    End Sub
+
+    <Fact>
+    Public Sub TheMasterScreenRefusesADuplicateKeywordAndSavesTheRest()
+        StartProgram()
+        Using form As New FormResistMasterData(False), answers As New MessageAnswerer
+            form.Show()
+            form.TabControl1.SelectTab(form.RoomTypeTabPage)
+            Application.DoEvents()
+            Dim grid As DataGridView = form.RoomTypeDataGridView
+            ' The program waits for the user in its idle time, which keeps an empty row last.
+            Application.RaiseIdle(EventArgs.Empty)
+            Dim row As Integer = grid.RowCount - 1
+            Type(grid, row, 0, "DUP")
+            Type(grid, row, 1, "Dup")
+            Application.RaiseIdle(EventArgs.Empty)
+            Type(grid, row + 1, 0, "DUP")
+            Assert.Contains("キーワード[DUP]は既に登録されています。", answers.Messages)
+            Assert.True(IsDBNull(grid.Rows(row + 1).Cells(0).Value))
+
+            CallPrivate(form, "RoomTypeSaveButton_Click", form, EventArgs.Empty)
+            Assert.Contains("保存しました。", answers.Messages)
+            form.Close()
+        End Using
+        Try
+            StartProgram()
+            Dim rooms As DataTable = ModuleMasterDataManage.GetRoomTypeMaster()
+            Assert.Single(rooms.Select("キーワード='DUP'"))
+            Assert.Empty(rooms.Select("キーワード IS NULL"))
+        Finally
+            ModuleMasterDataManage.UpdateRoomTypeMaster(ModuleMasterDataManage.GetRoomTypeMaster().Clone())
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Types a value into a grid cell and ends the edit, as the user does.
+    ''' </summary>
+    Private Sub Type(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As Integer, ByVal text As String)
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = text
+        grid.EndEdit()
+    End Sub
+
+    <Fact>
+    Public Sub SystemSettingsAreWrittenAndReadAtTheNextStart()
+        StartProgram()
+        Dim folder As String = NewFolder()
+        Try
+            Assert.True(ModuleSystemSetting.UpdateSystemFile(folder & "td", folder & "rd", folder & "pd"))
+            StartProgram()
+            Assert.Equal(folder & "td\", ModuleSystemSetting.TestDataDir)
+            Assert.Equal(folder & "rd\", ModuleSystemSetting.ReportDataDir)
+            Assert.Equal(folder & "pd\", ModuleSystemSetting.PictureDataDir)
+        Finally
+            File.Delete(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "MirumirukunSys", "SystemData", "SystemSetting.ssf"))
+        End Try
+    End Sub
+
+End Class

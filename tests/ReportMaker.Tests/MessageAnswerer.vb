@@ -1,0 +1,30 @@
+''' <summary>
+''' Answers the message boxes the program shows while a test runs, as a user would, and keeps
+''' their texts. Under Mono a message box is a form of its own type, MessageBoxForm.
+''' </summary>
+Public Class MessageAnswerer
+    Implements IDisposable
+
+    Private WithEvents m_Timer As New Timer With {.Interval = 20}
+    Private ReadOnly m_Answer As DialogResult
+
+    Public ReadOnly Property Messages As New List(Of String)
+
+    ''' <param name="answer">The answer to a question; a box with only OK is answered OK.</param>
+    Public Sub New(Optional ByVal answer As DialogResult = DialogResult.Yes)
+        m_Answer = answer
+        m_Timer.Start()
+    End Sub
+
+    Private Sub m_Timer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles m_Timer.Tick
+        For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+            Messages.Add(CStr(GetPrivate(box, "msgbox_text")))
+            box.DialogResult = If(CType(GetPrivate(box, "msgbox_buttons"), MessageBoxButtons) = MessageBoxButtons.OK, DialogResult.OK, m_Answer)
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        m_Timer.Dispose()
+    End Sub
+
+End Class
