@@ -746,21 +746,21 @@ Public Class FormConfirmReportData_PipeUse
         ' Designer columns are kept and bound by name. Handlers elsewhere use column positions: 4
         ' material, 5 join type, 6 length, 7 joint count, 8 leak count.
         Me.DataGridView1.AutoGenerateColumns = False
-        Me.DataGridView1.DataSource = reportDateView
 
-        Me.DataGridView1.Columns("column1").DataPropertyName = "試験種別"
-        Me.DataGridView1.Columns("column2").DataPropertyName = "試験開始時刻"
-        Me.DataGridView1.Columns("column3").DataPropertyName = "室・系統"
-        Me.DataGridView1.Columns("column4").DataPropertyName = "試験担当者"
-        Me.DataGridView1.Columns("column5").DataPropertyName = "配管材料"
-        Me.DataGridView1.Columns("column6").DataPropertyName = "接合種別"
-        Me.DataGridView1.Columns("column7").DataPropertyName = "配管延長m"
-        Me.DataGridView1.Columns("column8").DataPropertyName = "接合数"
-        Me.DataGridView1.Columns("column9").DataPropertyName = "漏水数"
-        Me.DataGridView1.Columns("column10").DataPropertyName = "機器判定"
-        Me.DataGridView1.Columns("column13").DataPropertyName = "最終合否"
-        Me.DataGridView1.Columns("column11").DataPropertyName = "備考有無"
-        Me.DataGridView1.Columns("column12").DataPropertyName = "写真有無"
+        Me.DataGridView1.Columns("Column1").DataPropertyName = "試験種別"
+        Me.DataGridView1.Columns("Column2").DataPropertyName = "試験開始時刻"
+        Me.DataGridView1.Columns("Column3").DataPropertyName = "室・系統"
+        Me.DataGridView1.Columns("Column4").DataPropertyName = "試験担当者"
+        Me.DataGridView1.Columns("Column5").DataPropertyName = "配管材料"
+        Me.DataGridView1.Columns("Column6").DataPropertyName = "接合種別"
+        Me.DataGridView1.Columns("Column7").DataPropertyName = "配管延長m"
+        Me.DataGridView1.Columns("Column8").DataPropertyName = "接合数"
+        Me.DataGridView1.Columns("Column9").DataPropertyName = "漏水数"
+        Me.DataGridView1.Columns("Column10").DataPropertyName = "機器判定"
+        Me.DataGridView1.Columns("Column13").DataPropertyName = "最終合否"
+        Me.DataGridView1.Columns("Column11").DataPropertyName = "備考有無"
+        Me.DataGridView1.Columns("Column12").DataPropertyName = "写真有無"
+        Me.DataGridView1.DataSource = reportDateView
         ' Runs after binding, because the per-row combo cells exist only once rows are bound.
         ComboBoxEdit()
     End Sub
@@ -864,7 +864,8 @@ Public Class FormConfirmReportData_PipeUse
 
             Dim strExt As String = System.IO.Path.GetExtension(path)
             ' A file that is not an image throws here, before anything is changed.
-            Dim bmp As New Bitmap(Image.FromFile(path))
+            ' Read through File, whose paths Mono maps like the program's other backslash paths.
+            Dim bmp As New Bitmap(Image.FromStream(System.IO.File.OpenRead(path)))
 
             Dim b_width As Long, b_height As Long
             Dim i_width As Double, i_height As Double, scale As Double
@@ -1047,7 +1048,7 @@ Public Class FormConfirmReportData_PipeUse
         Next
 
         Dim row2 As DataRow
-        Dim report_table As DataTable = m_ReportDataSet.Tables("帳票データテーブル").DefaultView.ToTable(True, "試験データファイルパス")
+        Dim report_table As DataTable = New DataView(m_ReportDataSet.Tables("帳票データテーブル")).ToTable(True, "試験データファイルパス")
         For Each row2 In report_table.Rows
             Dim test_data_file_path As String = row2("試験データファイルパス")
             If test_data_file_path <> "" Then
@@ -1664,43 +1665,43 @@ Public Class FormConfirmReportData_PipeUse
         ' 12 are column11 and column12.
         Select Case e.ColumnIndex
             Case 0
-                columnHearderName = "column1"
+                columnHearderName = "Column1"
                 ColumnName = "試験種別"
             Case 1
-                columnHearderName = "column2"
+                columnHearderName = "Column2"
                 ColumnName = "試験開始時刻"
             Case 2
-                columnHearderName = "column3"
+                columnHearderName = "Column3"
                 ColumnName = "室・系統"
             Case 3
-                columnHearderName = "column4"
+                columnHearderName = "Column4"
                 ColumnName = "試験担当者"
             Case 4
-                columnHearderName = "column5"
+                columnHearderName = "Column5"
                 ColumnName = "配管材料"
             Case 5
-                columnHearderName = "column6"
+                columnHearderName = "Column6"
                 ColumnName = "接合種別"
             Case 6
-                columnHearderName = "column7"
+                columnHearderName = "Column7"
                 ColumnName = "配管延長m"
             Case 7
-                columnHearderName = "column8"
+                columnHearderName = "Column8"
                 ColumnName = "接合数"
             Case 8
-                columnHearderName = "column9"
+                columnHearderName = "Column9"
                 ColumnName = "漏水数"
             Case 9
-                columnHearderName = "column10"
+                columnHearderName = "Column10"
                 ColumnName = "機器判定"
             Case 10
-                columnHearderName = "column13"
+                columnHearderName = "Column13"
                 ColumnName = "最終合否"
             Case 11
-                columnHearderName = "column11"
+                columnHearderName = "Column11"
                 ColumnName = "備考有無"
             Case 12
-                columnHearderName = "column12"
+                columnHearderName = "Column12"
                 ColumnName = "写真有無"
         End Select
         Dim dataview As DataView = DataGridView1.DataSource

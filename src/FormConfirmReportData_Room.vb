@@ -846,24 +846,23 @@ Public Class FormConfirmReportData_Room
             ' Set before DataSource so only the designer's columns are used and no column is
             ' generated for each table field.
             DataGridView1.AutoGenerateColumns = False
-            DataGridView1.DataSource = dataview
 
-            ' Column lookup by name ignores case, so "column1" finds Column1.
-            DataGridView1.Columns("column1").DataPropertyName = "試験種別"
-            DataGridView1.Columns("column2").DataPropertyName = "試験開始時刻"
-            DataGridView1.Columns("column3").DataPropertyName = "配管用途"
-            DataGridView1.Columns("column4").DataPropertyName = "試験担当者"
-            DataGridView1.Columns("column5").DataPropertyName = "配管材料"
-            DataGridView1.Columns("column6").DataPropertyName = "接合種別"
-            DataGridView1.Columns("column7").DataPropertyName = "配管延長m"
-            DataGridView1.Columns("column8").DataPropertyName = "接合数"
-            DataGridView1.Columns("column9").DataPropertyName = "漏水数"
-            DataGridView1.Columns("column10").DataPropertyName = "機器判定" '機器判定を設定
-            DataGridView1.Columns("column13").DataPropertyName = "最終合否"  '最終合否カラムを設定
+            DataGridView1.Columns("Column1").DataPropertyName = "試験種別"
+            DataGridView1.Columns("Column2").DataPropertyName = "試験開始時刻"
+            DataGridView1.Columns("Column3").DataPropertyName = "配管用途"
+            DataGridView1.Columns("Column4").DataPropertyName = "試験担当者"
+            DataGridView1.Columns("Column5").DataPropertyName = "配管材料"
+            DataGridView1.Columns("Column6").DataPropertyName = "接合種別"
+            DataGridView1.Columns("Column7").DataPropertyName = "配管延長m"
+            DataGridView1.Columns("Column8").DataPropertyName = "接合数"
+            DataGridView1.Columns("Column9").DataPropertyName = "漏水数"
+            DataGridView1.Columns("Column10").DataPropertyName = "機器判定" '機器判定を設定
+            DataGridView1.Columns("Column13").DataPropertyName = "最終合否"  '最終合否カラムを設定
             ' The 備考 and 写真 columns show the 有無 flags, which the note and photo handlers keep in
             ' step.
-            DataGridView1.Columns("column11").DataPropertyName = "備考有無" '備考カラムを設定
-            DataGridView1.Columns("column12").DataPropertyName = "写真有無" '写真有無カラムを設定
+            DataGridView1.Columns("Column11").DataPropertyName = "備考有無" '備考カラムを設定
+            DataGridView1.Columns("Column12").DataPropertyName = "写真有無" '写真有無カラムを設定
+            DataGridView1.DataSource = dataview
 
             ' Rebuilds the per-cell item lists for the rows now shown.
             ComboBoxEdit()
@@ -1014,7 +1013,8 @@ Public Class FormConfirmReportData_Room
             Dim ext As String
             ext = System.IO.Path.GetExtension(path)
             'ビットマップ画像を読み込む
-            Dim original_bmp As New System.Drawing.Bitmap(System.Drawing.Image.FromFile(path))
+            ' Read through File, whose paths Mono maps like the program's other backslash paths.
+            Dim original_bmp As New System.Drawing.Bitmap(System.Drawing.Image.FromStream(System.IO.File.OpenRead(path)))
 
             Dim factor_h As Double
             Dim factor_w As Double
@@ -1308,10 +1308,9 @@ Public Class FormConfirmReportData_Room
             report_row.Item("帳票") = "○"
         Next
 
-        ' This goes through DefaultView, so only file paths of rows that pass the grid's current
-        ' RowFilter are visited: 選択=True plus the two combo filters. The loop above marks every
-        ' row.
-        report_data_table = m_ReportDataSet.Tables("帳票データテーブル").DefaultView.ToTable(True, "試験データファイルパス")
+        ' A view of its own, not the grid's filtered DefaultView, so the test data files of every
+        ' row marked above are visited.
+        report_data_table = New DataView(m_ReportDataSet.Tables("帳票データテーブル")).ToTable(True, "試験データファイルパス")
 
         For Each row As DataRow In report_data_table.Rows
 
@@ -2170,43 +2169,43 @@ Public Class FormConfirmReportData_Room
         ' 10, before Column11 and Column12.
         Select Case e.ColumnIndex
             Case 0
-                header = "column1"
+                header = "Column1"
                 colname = "試験種別"
             Case 1
-                header = "column2"
+                header = "Column2"
                 colname = "試験開始時刻"
             Case 2
-                header = "column3"
+                header = "Column3"
                 colname = "配管用途"
             Case 3
-                header = "column4"
+                header = "Column4"
                 colname = "試験担当者"
             Case 4
-                header = "column5"
+                header = "Column5"
                 colname = "配管材料"
             Case 5
-                header = "column6"
+                header = "Column6"
                 colname = "接合種別"
             Case 6
-                header = "column7"
+                header = "Column7"
                 colname = "配管延長m"
             Case 7
-                header = "column8"
+                header = "Column8"
                 colname = "接合数"
             Case 8
-                header = "column9"
+                header = "Column9"
                 colname = "漏水数"
             Case 9
-                header = "column10"
+                header = "Column10"
                 colname = "機器判定"
             Case 10
-                header = "column13"
+                header = "Column13"
                 colname = "最終合否"
             Case 11
-                header = "column11"
+                header = "Column11"
                 colname = "備考有無"
             Case 12
-                header = "column12"
+                header = "Column12"
                 colname = "写真有無"
         End Select
 

@@ -33,13 +33,13 @@ Public Class FormSelectConstraction
         'グリッドビューに表示する。
         Me.DataGridView1.AutoGenerateColumns = False
         ' AutoGenerateColumns is off before binding so only the designer columns appear; each is
-        ' mapped to a table column by name below.
-        Me.DataGridView1.DataSource = dt
+        ' mapped to a table column by name first.
         Me.DataGridView1.Columns.Item("const_name_column").DataPropertyName = "工事名称"
         Me.DataGridView1.Columns.Item("const_comp_column").DataPropertyName = "工事会社"
         Me.DataGridView1.Columns.Item("const_chief_column").DataPropertyName = "工事会社責任者"
         Me.DataGridView1.Columns.Item("test_comp_column").DataPropertyName = "試験会社"
         Me.DataGridView1.Columns.Item("test_chief_column").DataPropertyName = "試験会社責任者"
+        Me.DataGridView1.DataSource = dt
     End Sub
 
     '次へボタン
@@ -86,12 +86,12 @@ Public Class FormSelectConstraction
 
         'グリッドビューに表示する。
         Me.DataGridView1.AutoGenerateColumns = False
-        Me.DataGridView1.DataSource = dt
         Me.DataGridView1.Columns.Item("const_name_column").DataPropertyName = "工事名称"
         Me.DataGridView1.Columns.Item("const_comp_column").DataPropertyName = "工事会社"
         Me.DataGridView1.Columns.Item("const_chief_column").DataPropertyName = "工事会社責任者"
         Me.DataGridView1.Columns.Item("test_comp_column").DataPropertyName = "試験会社"
         Me.DataGridView1.Columns.Item("test_chief_column").DataPropertyName = "試験会社責任者"
+        Me.DataGridView1.DataSource = dt
 
         '選択表示抑制
         Me.DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect

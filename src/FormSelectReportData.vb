@@ -571,6 +571,9 @@ Public Class FormSelectReportData
 
             '帳票データファイルの読み出し
             ReadReportDataFile(ofd.FileName)
+            ' Setting the text raises no SelectedIndexChanged for a file not in the list, so the flag
+            ' is cleared here too.
+            m_ReferReportFile = ""
 
         Else
             Exit Sub
@@ -657,19 +660,19 @@ Public Class FormSelectReportData
         ' This must be off before DataSource is set, or the grid would add its own columns next to
         ' the designer ones. The designer columns are bound by DataPropertyName below.
         DataGridView1.AutoGenerateColumns = False
+        DataGridView1.Columns("Column1").DataPropertyName = "選択"
+        DataGridView1.Columns("Column10").DataPropertyName = "帳票"
+        DataGridView1.Columns("Column2").DataPropertyName = "機器判定"
+        DataGridView1.Columns("Column3").DataPropertyName = "試験開始時刻"
+        DataGridView1.Columns("Column4").DataPropertyName = "棟・工区・建物用途"
+        DataGridView1.Columns("Column5").DataPropertyName = "室・系統"
+        DataGridView1.Columns("Column6").DataPropertyName = "配管用途"
+        DataGridView1.Columns("Column7").DataPropertyName = "試験種別"
+        DataGridView1.Columns("Column8").DataPropertyName = "担当者ID"
+        DataGridView1.Columns("Column9").DataPropertyName = "試験担当者"
         ' The grid is bound to DefaultView, and the header sort relies on this when it casts
         ' DataSource back to DataView.
         DataGridView1.DataSource = m_ReportDataSet.Tables("帳票データテーブル").DefaultView
-        DataGridView1.Columns("column1").DataPropertyName = "選択"
-        DataGridView1.Columns("column10").DataPropertyName = "帳票"
-        DataGridView1.Columns("column2").DataPropertyName = "機器判定"
-        DataGridView1.Columns("column3").DataPropertyName = "試験開始時刻"
-        DataGridView1.Columns("column4").DataPropertyName = "棟・工区・建物用途"
-        DataGridView1.Columns("column5").DataPropertyName = "室・系統"
-        DataGridView1.Columns("column6").DataPropertyName = "配管用途"
-        DataGridView1.Columns("column7").DataPropertyName = "試験種別"
-        DataGridView1.Columns("column8").DataPropertyName = "担当者ID"
-        DataGridView1.Columns("column9").DataPropertyName = "試験担当者"
 
         '工事情報の読み込み
         Dim dt = ModuleMasterDataManage.FindConstractionInfo(m_ConstName)
@@ -879,39 +882,39 @@ Public Class FormSelectReportData
             ' These indexes follow the designer column order, with 0 being the check box column.
             ' Reordering the columns breaks this mapping.
             Case 1 '帳票
-                targetname = "column10"
+                targetname = "Column10"
                 targetname2 = "帳票"
 
             Case 2 '機器判定
-                targetname = "column2"
+                targetname = "Column2"
                 targetname2 = "機器判定"
 
             Case 3 '試験開始時刻
-                targetname = "column3"
+                targetname = "Column3"
                 targetname2 = "試験開始時刻"
 
             Case 4 '棟・工区・建物用途
-                targetname = "column4"
+                targetname = "Column4"
                 targetname2 = "棟・工区・建物用途"
 
             Case 5 '室・系統
-                targetname = "column5"
+                targetname = "Column5"
                 targetname2 = "室・系統"
 
             Case 6 '配管用途
-                targetname = "column6"
+                targetname = "Column6"
                 targetname2 = "配管用途"
 
             Case 7 '試験種別
-                targetname = "column7"
+                targetname = "Column7"
                 targetname2 = "試験種別"
 
             Case 8 '担当者ID
-                targetname = "column8"
+                targetname = "Column8"
                 targetname2 = "担当者ID"
 
             Case 9 '試験担当者
-                targetname = "column9"
+                targetname = "Column9"
                 targetname2 = "試験担当者"
 
             Case Else

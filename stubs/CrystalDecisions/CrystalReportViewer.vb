@@ -42,7 +42,27 @@ Namespace CrystalDecisions.Windows.Forms
             If TypeOf source Is DataSet AndAlso DirectCast(source, DataSet).Tables.Count > 0 Then
                 source = DirectCast(source, DataSet).Tables(0)
             End If
-            m_Grid.DataSource = source
+            m_Grid.DataSource = Nothing
+            m_Grid.Columns.Clear()
+            Dim table As DataTable = TryCast(source, DataTable)
+            If table Is Nothing Then
+                Return
+            End If
+            ' One column a field, named before the grid is bound; byte arrays are images.
+            m_Grid.AutoGenerateColumns = False
+            For Each field As DataColumn In table.Columns
+                Dim column As DataGridViewColumn
+                If field.DataType Is GetType(Byte()) Then
+                    column = New DataGridViewImageColumn With {.ImageLayout = DataGridViewImageCellLayout.Zoom, .Width = 200}
+                Else
+                    column = New DataGridViewTextBoxColumn
+                End If
+                column.Name = field.ColumnName
+                column.HeaderText = field.ColumnName
+                column.DataPropertyName = field.ColumnName
+                m_Grid.Columns.Add(column)
+            Next
+            m_Grid.DataSource = table
         End Sub
 
         Public Sub ShowFirstPage()
@@ -56,6 +76,13 @@ Namespace CrystalDecisions.Windows.Forms
         Private Sub ShowPage(ByVal index As Integer)
             If index >= 0 AndAlso index < m_Grid.Rows.Count AndAlso m_Grid.Columns.Count > 0 Then
                 m_Grid.CurrentCell = m_Grid.Rows(index).Cells(0)
+            End If
+        End Sub
+
+        Private Sub m_Grid_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles m_Grid.CellFormatting
+            If TypeOf e.Value Is Byte() Then
+                e.Value = System.Drawing.Image.FromStream(New IO.MemoryStream(DirectCast(e.Value, Byte())))
+                e.FormattingApplied = True
             End If
         End Sub
 
