@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Answers the message boxes the program shows while a test runs, as a user would, and keeps
-''' their texts. Under Mono a message box is a form of its own type, MessageBoxForm.
+''' their texts; it also closes the report preview and keeps its pages. Under Mono a message box
+''' is a form of its own type, MessageBoxForm.
 ''' </summary>
 Public Class MessageAnswerer
     Implements IDisposable
@@ -9,6 +10,11 @@ Public Class MessageAnswerer
     Private ReadOnly m_Answer As DialogResult
 
     Public ReadOnly Property Messages As New List(Of String)
+
+    ''' <summary>
+    ''' The pages (ReportTable rows) of the last preview that was shown.
+    ''' </summary>
+    Public Property Pages As DataTable
 
     ''' <param name="answer">The answer to a question; a box with only OK is answered OK.</param>
     Public Sub New(Optional ByVal answer As DialogResult = DialogResult.Yes)
@@ -20,6 +26,10 @@ Public Class MessageAnswerer
         For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
             Messages.Add(CStr(GetPrivate(box, "msgbox_text")))
             box.DialogResult = If(CType(GetPrivate(box, "msgbox_buttons"), MessageBoxButtons) = MessageBoxButtons.OK, DialogResult.OK, m_Answer)
+        Next
+        For Each preview As FormReportImage In Application.OpenForms.OfType(Of FormReportImage)().Where(Function(f) f.Visible).ToList()
+            Pages = CType(GetPrivate(preview, "m_ReportDataSet"), DataSet1).ReportTable.Copy()
+            preview.Close()
         Next
     End Sub
 
