@@ -835,6 +835,10 @@ Public Class FormResistMasterData
     ''' </summary>
     Private Sub UserIDDataGridView_CellEndEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles UserIDDataGridView.CellEndEdit
         If e.ColumnIndex = 0 Then
+            ' A cleared cell is DBNull on .NET; Mono's grid commits "" instead.
+            If "".Equals(UserIDDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
+                UserIDDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = DBNull.Value
+            End If
             If Not IsDBNull(UserIDDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
                 Dim count As Integer
                 Dim check_exist As Boolean = False
@@ -874,6 +878,10 @@ Public Class FormResistMasterData
         Dim dv = CType(sender, DataGridView)
 
         If e.ColumnIndex = 0 Then
+            ' A cleared cell is DBNull on .NET; Mono's grid commits "" instead.
+            If "".Equals(dv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
+                dv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = DBNull.Value
+            End If
             If Not IsDBNull(dv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
                 Dim count As Integer
                 Dim check_exist As Boolean = False

@@ -68,6 +68,25 @@ Public Class MasterDataTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TheMasterScreenAsksForAClearedIdAndPutsItBack()
+        StartProgram()
+        Using form As New FormResistMasterData(False), answers As New MessageAnswerer
+            form.Show()
+            form.TabControl1.SelectTab(form.UserIdTabPage)
+            Application.DoEvents()
+            Dim grid As DataGridView = form.UserIDDataGridView
+            Application.RaiseIdle(EventArgs.Empty)
+            Dim row As Integer = grid.RowCount - 1
+            Type(grid, row, 0, "U002")
+            Application.RaiseIdle(EventArgs.Empty)
+            Type(grid, row, 0, "")
+            Assert.Equal({"担当者IDは必ず設定して下さい。"}, answers.Messages)
+            Assert.Equal("U002", grid.Rows(row).Cells(0).Value)
+            form.Close()
+        End Using
+    End Sub
+
     ''' <summary>
     ''' Types a value into a grid cell and ends the edit, as the user does.
     ''' </summary>
