@@ -12,6 +12,7 @@ Namespace CrystalDecisions.Windows.Forms
         Inherits UserControl
 
         Private WithEvents m_Grid As New DataGridView
+        Private ReadOnly m_EmptyImage As New System.Drawing.Bitmap(1, 1)
 
         Public Property ActiveViewIndex As Integer
         Public Property ReportSource As Object
@@ -82,6 +83,10 @@ Namespace CrystalDecisions.Windows.Forms
         Private Sub m_Grid_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles m_Grid.CellFormatting
             If TypeOf e.Value Is Byte() Then
                 e.Value = System.Drawing.Image.FromStream(New IO.MemoryStream(DirectCast(e.Value, Byte())))
+                e.FormattingApplied = True
+            ElseIf TypeOf e.Value Is DBNull AndAlso TypeOf m_Grid.Columns(e.ColumnIndex) Is DataGridViewImageColumn Then
+                ' An empty photo or graph slot is an empty cell (Mono paints Nothing as a missing image).
+                e.Value = m_EmptyImage
                 e.FormattingApplied = True
             End If
         End Sub
