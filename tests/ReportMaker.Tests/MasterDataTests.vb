@@ -40,13 +40,8 @@ Public Class MasterDataTests
     Public Sub TheMasterScreenRefusesADuplicateKeywordAndSavesTheRest()
         StartProgram()
         Using form As New FormResistMasterData(False), answers As New MessageAnswerer
-            form.Show()
-            form.TabControl1.SelectTab(form.RoomTypeTabPage)
-            Application.DoEvents()
             Dim grid As DataGridView = form.RoomTypeDataGridView
-            ' The program waits for the user in its idle time, which keeps an empty row last.
-            Application.RaiseIdle(EventArgs.Empty)
-            Dim row As Integer = grid.RowCount - 1
+            Dim row As Integer = ShowEmptyRow(form, form.RoomTypeTabPage, grid)
             Type(grid, row, 0, "DUP")
             Type(grid, row, 1, "Dup")
             Application.RaiseIdle(EventArgs.Empty)
@@ -72,12 +67,8 @@ Public Class MasterDataTests
     Public Sub TheMasterScreenAsksForAClearedIdAndPutsItBack()
         StartProgram()
         Using form As New FormResistMasterData(False), answers As New MessageAnswerer
-            form.Show()
-            form.TabControl1.SelectTab(form.UserIdTabPage)
-            Application.DoEvents()
             Dim grid As DataGridView = form.UserIDDataGridView
-            Application.RaiseIdle(EventArgs.Empty)
-            Dim row As Integer = grid.RowCount - 1
+            Dim row As Integer = ShowEmptyRow(form, form.UserIdTabPage, grid)
             Type(grid, row, 0, "U002")
             Application.RaiseIdle(EventArgs.Empty)
             Type(grid, row, 0, "")
@@ -86,6 +77,18 @@ Public Class MasterDataTests
             form.Close()
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Shows the master screen on a tab and gives the index of the grid's empty last row, which the
+    ''' program keeps there in its idle time, while it waits for the user.
+    ''' </summary>
+    Private Function ShowEmptyRow(ByVal form As FormResistMasterData, ByVal tab As TabPage, ByVal grid As DataGridView) As Integer
+        form.Show()
+        form.TabControl1.SelectTab(tab)
+        Application.DoEvents()
+        Application.RaiseIdle(EventArgs.Empty)
+        Return grid.RowCount - 1
+    End Function
 
     ''' <summary>
     ''' Types a value into a grid cell and ends the edit, as the user does.
