@@ -141,8 +141,10 @@ Public Class FormSystemSetting
                 IO.Directory.CreateDirectory(PictureDataTextBox.Text)
             End If
 
-            'データフォルダ編集
-            UpdateSystemFile(TestDataDirTextBox.Text, ReportDataDirTextBox.Text, PictureDataTextBox.Text)
+            'データフォルダ編集(失敗は下のCatchで知らせる)
+            If UpdateSystemFile(TestDataDirTextBox.Text, ReportDataDirTextBox.Text, PictureDataTextBox.Text) = False Then
+                Throw New System.IO.IOException()
+            End If
 
             MessageBox.Show("保存しました。")
 

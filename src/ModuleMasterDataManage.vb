@@ -139,11 +139,12 @@ Module ModuleMasterDataManage
             Try
                 m_UserIdTable.RemotingFormat = SerializationFormat.Binary
                 Dim f As BinaryFormatter = New BinaryFormatter
-                Dim fs As FileStream = System.IO.File.OpenRead(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.UserId))
-                If IsNothing(fs) = False Then
-                    m_UserIdTable = CType(f.Deserialize(fs), DataTable)
-                    fs.Close()
-                End If
+                Using fs As FileStream = System.IO.File.OpenRead(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.UserId))
+                    If IsNothing(fs) = False Then
+                        m_UserIdTable = CType(f.Deserialize(fs), DataTable)
+                        fs.Close()
+                    End If
+                End Using
             Catch
 
                 '保存ファイルがアクセス不可なら新規作成
@@ -181,11 +182,12 @@ Module ModuleMasterDataManage
 
                 m_BuildingTypeTable.RemotingFormat = SerializationFormat.Binary
                 Dim f As BinaryFormatter = New BinaryFormatter
-                Dim fs As FileStream = System.IO.File.OpenRead(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.BuildingType))
-                If IsNothing(fs) = False Then
-                    m_BuildingTypeTable = CType(f.Deserialize(fs), DataTable)
-                    fs.Close()
-                End If
+                Using fs As FileStream = System.IO.File.OpenRead(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.BuildingType))
+                    If IsNothing(fs) = False Then
+                        m_BuildingTypeTable = CType(f.Deserialize(fs), DataTable)
+                        fs.Close()
+                    End If
+                End Using
             Catch
                 m_BuildingTypeTable = New System.Data.DataTable("棟・工区・建物用途テーブル")
                 m_BuildingTypeTable.Columns.Add(New DataColumn("登録No", System.Type.GetType("System.Int32")))
@@ -218,11 +220,12 @@ Module ModuleMasterDataManage
 
                 m_RoomTypeTable.RemotingFormat = SerializationFormat.Binary
                 Dim f As BinaryFormatter = New BinaryFormatter
-                Dim fs As FileStream = System.IO.File.OpenRead(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.RoomType))
-                If IsNothing(fs) = False Then
-                    m_RoomTypeTable = CType(f.Deserialize(fs), DataTable)
-                    fs.Close()
-                End If
+                Using fs As FileStream = System.IO.File.OpenRead(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.RoomType))
+                    If IsNothing(fs) = False Then
+                        m_RoomTypeTable = CType(f.Deserialize(fs), DataTable)
+                        fs.Close()
+                    End If
+                End Using
             Catch
                 m_RoomTypeTable = New System.Data.DataTable("室・系統テーブル")
                 m_RoomTypeTable.Columns.Add(New DataColumn("登録No", System.Type.GetType("System.Int32")))
@@ -265,11 +268,12 @@ Module ModuleMasterDataManage
 
                 m_PipeUseTable.RemotingFormat = SerializationFormat.Binary
                 Dim f As BinaryFormatter = New BinaryFormatter
-                Dim fs As FileStream = System.IO.File.OpenRead(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.PipeUse))
-                If IsNothing(fs) = False Then
-                    m_PipeUseTable = CType(f.Deserialize(fs), DataTable)
-                    fs.Close()
-                End If
+                Using fs As FileStream = System.IO.File.OpenRead(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.PipeUse))
+                    If IsNothing(fs) = False Then
+                        m_PipeUseTable = CType(f.Deserialize(fs), DataTable)
+                        fs.Close()
+                    End If
+                End Using
             Catch
                 m_PipeUseTable = New System.Data.DataTable("配管用途テーブル")
                 m_PipeUseTable.Columns.Add(New DataColumn("登録No", System.Type.GetType("System.Int32")))
@@ -298,11 +302,12 @@ Module ModuleMasterDataManage
 
                 m_PipeMaterialTable.RemotingFormat = SerializationFormat.Binary
                 Dim f As BinaryFormatter = New BinaryFormatter
-                Dim fs As FileStream = System.IO.File.OpenRead(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.PipeMaterial))
-                If IsNothing(fs) = False Then
-                    m_PipeMaterialTable = CType(f.Deserialize(fs), DataTable)
-                    fs.Close()
-                End If
+                Using fs As FileStream = System.IO.File.OpenRead(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.PipeMaterial))
+                    If IsNothing(fs) = False Then
+                        m_PipeMaterialTable = CType(f.Deserialize(fs), DataTable)
+                        fs.Close()
+                    End If
+                End Using
             Catch
                 m_PipeMaterialTable = New System.Data.DataTable("配管材料テーブル")
                 m_PipeMaterialTable.Columns.Add(New DataColumn("名称", System.Type.GetType("System.String")))
@@ -336,11 +341,12 @@ Module ModuleMasterDataManage
 
                 m_ConnectTypeTable.RemotingFormat = SerializationFormat.Binary
                 Dim f As BinaryFormatter = New BinaryFormatter
-                Dim fs As FileStream = System.IO.File.OpenRead(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.ConnectType))
-                If IsNothing(fs) = False Then
-                    m_ConnectTypeTable = CType(f.Deserialize(fs), DataTable)
-                    fs.Close()
-                End If
+                Using fs As FileStream = System.IO.File.OpenRead(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.ConnectType))
+                    If IsNothing(fs) = False Then
+                        m_ConnectTypeTable = CType(f.Deserialize(fs), DataTable)
+                        fs.Close()
+                    End If
+                End Using
             Catch
                 m_ConnectTypeTable = New System.Data.DataTable("接合種別テーブル")
                 m_ConnectTypeTable.Columns.Add(New DataColumn("名称", System.Type.GetType("System.String")))
@@ -362,11 +368,12 @@ Module ModuleMasterDataManage
 
                 m_ConstractionInfoTable.RemotingFormat = SerializationFormat.Binary
                 Dim f As BinaryFormatter = New BinaryFormatter
-                Dim fs As FileStream = System.IO.File.OpenRead(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.ConstractionInfo))
-                If IsNothing(fs) = False Then
-                    m_ConstractionInfoTable = CType(f.Deserialize(fs), DataTable)
-                    fs.Close()
-                End If
+                Using fs As FileStream = System.IO.File.OpenRead(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.ConstractionInfo))
+                    If IsNothing(fs) = False Then
+                        m_ConstractionInfoTable = CType(f.Deserialize(fs), DataTable)
+                        fs.Close()
+                    End If
+                End Using
             Catch
 
                 '保存ファイルがアクセス不可なら新規作成
@@ -400,13 +407,14 @@ Module ModuleMasterDataManage
             Try
                 m_UserIdTable.RemotingFormat = SerializationFormat.Binary
                 Dim f As BinaryFormatter = New BinaryFormatter
-                Dim fs As FileStream = System.IO.File.OpenWrite(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.UserId))
-                If IsNothing(fs) = False Then
-                    f.Serialize(fs, m_UserIdTable)
-                    fs.Close()
-                Else
-                    b = False
-                End If
+                Using fs As FileStream = System.IO.File.Create(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.UserId))
+                    If IsNothing(fs) = False Then
+                        f.Serialize(fs, m_UserIdTable)
+                        fs.Close()
+                    Else
+                        b = False
+                    End If
+                End Using
             Catch
                 b = False
             End Try
@@ -417,13 +425,14 @@ Module ModuleMasterDataManage
             Try
                 m_BuildingTypeTable.RemotingFormat = SerializationFormat.Binary
                 Dim f As BinaryFormatter = New BinaryFormatter
-                Dim fs As FileStream = System.IO.File.OpenWrite(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.BuildingType))
-                If IsNothing(fs) = False Then
-                    f.Serialize(fs, m_BuildingTypeTable)
-                    fs.Close()
-                Else
-                    b = False
-                End If
+                Using fs As FileStream = System.IO.File.Create(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.BuildingType))
+                    If IsNothing(fs) = False Then
+                        f.Serialize(fs, m_BuildingTypeTable)
+                        fs.Close()
+                    Else
+                        b = False
+                    End If
+                End Using
             Catch
                 b = False
             End Try
@@ -434,13 +443,14 @@ Module ModuleMasterDataManage
             Try
                 m_RoomTypeTable.RemotingFormat = SerializationFormat.Binary
                 Dim f As BinaryFormatter = New BinaryFormatter
-                Dim fs As FileStream = System.IO.File.OpenWrite(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.RoomType))
-                If IsNothing(fs) = False Then
-                    f.Serialize(fs, m_RoomTypeTable)
-                    fs.Close()
-                Else
-                    b = False
-                End If
+                Using fs As FileStream = System.IO.File.Create(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.RoomType))
+                    If IsNothing(fs) = False Then
+                        f.Serialize(fs, m_RoomTypeTable)
+                        fs.Close()
+                    Else
+                        b = False
+                    End If
+                End Using
             Catch
                 b = False
             End Try
@@ -451,13 +461,14 @@ Module ModuleMasterDataManage
             Try
                 m_PipeUseTable.RemotingFormat = SerializationFormat.Binary
                 Dim f As BinaryFormatter = New BinaryFormatter
-                Dim fs As FileStream = System.IO.File.OpenWrite(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.PipeUse))
-                If IsNothing(fs) = False Then
-                    f.Serialize(fs, m_PipeUseTable)
-                    fs.Close()
-                Else
-                    b = False
-                End If
+                Using fs As FileStream = System.IO.File.Create(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.PipeUse))
+                    If IsNothing(fs) = False Then
+                        f.Serialize(fs, m_PipeUseTable)
+                        fs.Close()
+                    Else
+                        b = False
+                    End If
+                End Using
             Catch
                 b = False
             End Try
@@ -468,13 +479,14 @@ Module ModuleMasterDataManage
             Try
                 m_PipeMaterialTable.RemotingFormat = SerializationFormat.Binary
                 Dim f As BinaryFormatter = New BinaryFormatter
-                Dim fs As FileStream = System.IO.File.OpenWrite(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.PipeMaterial))
-                If IsNothing(fs) = False Then
-                    f.Serialize(fs, m_PipeMaterialTable)
-                    fs.Close()
-                Else
-                    b = False
-                End If
+                Using fs As FileStream = System.IO.File.Create(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.PipeMaterial))
+                    If IsNothing(fs) = False Then
+                        f.Serialize(fs, m_PipeMaterialTable)
+                        fs.Close()
+                    Else
+                        b = False
+                    End If
+                End Using
             Catch
                 b = False
             End Try
@@ -485,13 +497,14 @@ Module ModuleMasterDataManage
             Try
                 m_ConnectTypeTable.RemotingFormat = SerializationFormat.Binary
                 Dim f As BinaryFormatter = New BinaryFormatter
-                Dim fs As FileStream = System.IO.File.OpenWrite(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.ConnectType))
-                If IsNothing(fs) = False Then
-                    f.Serialize(fs, m_ConnectTypeTable)
-                    fs.Close()
-                Else
-                    b = False
-                End If
+                Using fs As FileStream = System.IO.File.Create(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.ConnectType))
+                    If IsNothing(fs) = False Then
+                        f.Serialize(fs, m_ConnectTypeTable)
+                        fs.Close()
+                    Else
+                        b = False
+                    End If
+                End Using
             Catch
                 b = False
             End Try
@@ -502,13 +515,14 @@ Module ModuleMasterDataManage
             Try
                 m_ConstractionInfoTable.RemotingFormat = SerializationFormat.Binary
                 Dim f As BinaryFormatter = New BinaryFormatter
-                Dim fs As FileStream = System.IO.File.OpenWrite(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.ConstractionInfo))
-                If IsNothing(fs) = False Then
-                    f.Serialize(fs, m_ConstractionInfoTable)
-                    fs.Close()
-                Else
-                    b = False
-                End If
+                Using fs As FileStream = System.IO.File.Create(ModuleSystemSetting.GetMasterDataFilePath(ModuleSystemSetting.MasterDataType.ConstractionInfo))
+                    If IsNothing(fs) = False Then
+                        f.Serialize(fs, m_ConstractionInfoTable)
+                        fs.Close()
+                    Else
+                        b = False
+                    End If
+                End Using
             Catch
                 b = False
             End Try
@@ -669,13 +683,14 @@ Module ModuleMasterDataManage
         Try
             ds.RemotingFormat = SerializationFormat.Binary
             Dim f As BinaryFormatter = New BinaryFormatter
-            Dim fs As FileStream = System.IO.File.OpenWrite(ModuleSystemSetting.GetReportSettingFilePath(const_name))
-            If IsNothing(fs) = False Then
-                f.Serialize(fs, ds)
-                fs.Close()
-            Else
-                b = False
-            End If
+            Using fs As FileStream = System.IO.File.Create(ModuleSystemSetting.GetReportSettingFilePath(const_name))
+                If IsNothing(fs) = False Then
+                    f.Serialize(fs, ds)
+                    fs.Close()
+                Else
+                    b = False
+                End If
+            End Using
         Catch
             b = False
         End Try
@@ -781,11 +796,13 @@ Module ModuleMasterDataManage
         Try
             ds.RemotingFormat = SerializationFormat.Binary
             Dim f As BinaryFormatter = New BinaryFormatter
-            Dim fs As FileStream = System.IO.File.OpenRead(ModuleSystemSetting.GetReportSettingFilePath(const_name))
-            If IsNothing(fs) = False Then
-                ds = CType(f.Deserialize(fs), System.Data.DataSet)
-                fs.Close()
-            End If
+            f.Binder = New DataFileBinder
+            Using fs As FileStream = System.IO.File.OpenRead(ModuleSystemSetting.GetReportSettingFilePath(const_name))
+                If IsNothing(fs) = False Then
+                    ds = CType(f.Deserialize(fs), System.Data.DataSet)
+                    fs.Close()
+                End If
+            End Using
         Catch
         End Try
         Return ds
@@ -838,6 +855,8 @@ Module ModuleMasterDataManage
     ''' <param name="pipe_use">配管用途名称</param>
     Public Function AddNewPipeUse(ByVal pipe_use As String) As Boolean
 
+        Dim b As Boolean = True
+
         'マスター取得
         Dim t_pipe_material As DataTable = GetPipeMateialMaster()
         Dim t_fixed_pipe_material As DataTable = GetFixedPipeMateialMaster()
@@ -849,6 +868,10 @@ Module ModuleMasterDataManage
 
             Dim const_name As String = System.IO.Path.GetFileName(path)
             Dim ds As DataSet = GetReportSetting(const_name)
+            '帳票設定ファイルが無い、又は読めないフォルダは飛ばす
+            If IsNothing(ds.Tables("配管用途テーブル")) Then
+                Continue For
+            End If
 
             '固定項目
             For Each row1 As DataRow In t_fixed_pipe_material.Rows
@@ -874,11 +897,13 @@ Module ModuleMasterDataManage
                 Next
             Next
             'データセットを上書き
-            UpdateReportSetting(const_name, ds)
+            If UpdateReportSetting(const_name, ds) = False Then
+                b = False
+            End If
         Next
 
         '完了
-        Return True
+        Return b
 
     End Function
 
@@ -887,6 +912,8 @@ Module ModuleMasterDataManage
     ''' </summary>
     ''' <param name="pipe_material">配管材料名称</param>
     Public Function AddNewPipeMaterial(ByVal pipe_material As String) As Boolean
+
+        Dim b As Boolean = True
 
         'マスター取得
         Dim t_pipe_use As DataTable = GetPipeUseMaster()
@@ -898,6 +925,10 @@ Module ModuleMasterDataManage
 
             Dim const_name As String = System.IO.Path.GetFileName(path)
             Dim ds As DataSet = GetReportSetting(const_name)
+            '帳票設定ファイルが無い、又は読めないフォルダは飛ばす
+            If IsNothing(ds.Tables("配管用途テーブル")) Then
+                Continue For
+            End If
 
             '普通項目
             For Each row1 As DataRow In t_pipe_use.Rows
@@ -911,11 +942,13 @@ Module ModuleMasterDataManage
                 Next
             Next
             'データセットを上書き
-            UpdateReportSetting(const_name, ds)
+            If UpdateReportSetting(const_name, ds) = False Then
+                b = False
+            End If
         Next
 
         '完了
-        Return True
+        Return b
 
     End Function
 

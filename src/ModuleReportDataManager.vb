@@ -105,23 +105,24 @@ Friend Module ModuleReportDataManager
         Dim ret As Boolean = True
 
         Try
-            'DataSetの出力形式をバイナリ形式に設定します
-            dataset.RemotingFormat = SerializationFormat.Binary
-
             'フォーマットするクラスを作成
             Dim bf As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter = _
                 New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            bf.Binder = New DataFileBinder
 
             'ファイルを開く
-            Dim fs As System.IO.FileStream = System.IO.File.OpenRead(path)
-            If IsNothing(fs) = False Then
-                'デシリアル化してBindingオブジェクトを復元する
-                dataset = DirectCast(bf.Deserialize(fs), DataSet)
-                'ファイルを閉じる
-                fs.Close()
-            Else
-                ret = False
-            End If
+            Using fs As System.IO.FileStream = System.IO.File.OpenRead(path)
+                If IsNothing(fs) = False Then
+                    'デシリアル化してBindingオブジェクトを復元する
+                    dataset = DirectCast(bf.Deserialize(fs), DataSet)
+                    'DataSetの出力形式をバイナリ形式に設定します
+                    dataset.RemotingFormat = SerializationFormat.Binary
+                    'ファイルを閉じる
+                    fs.Close()
+                Else
+                    ret = False
+                End If
+            End Using
 
         Catch ex As Exception
             ret = False
@@ -150,17 +151,18 @@ Friend Module ModuleReportDataManager
                 New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
 
             'ファイルを開く
-            Dim fs As System.IO.FileStream = System.IO.File.OpenWrite(path)
-            If IsNothing(fs) = False Then
+            Using fs As System.IO.FileStream = System.IO.File.Create(path)
+                If IsNothing(fs) = False Then
 
-                'シリアル化する
-                bf.Serialize(fs, dataset)
+                    'シリアル化する
+                    bf.Serialize(fs, dataset)
 
-                'ファイルを閉じる
-                fs.Close()
-            Else
-                ret = False
-            End If
+                    'ファイルを閉じる
+                    fs.Close()
+                Else
+                    ret = False
+                End If
+            End Using
 
         Catch ex As Exception
             ret = False

@@ -75,14 +75,15 @@ Friend Module ModuleSystemSetting
                 New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
 
             'ファイルを開く
-            Dim fs As System.IO.FileStream = System.IO.File.OpenRead(path)
-            If IsNothing(fs) = False Then
-                'デシリアル化してBindingオブジェクトを復元する
-                datatable = DirectCast(bf.Deserialize(fs), DataTable)
-                fs.Close()
-            Else
-                ret = False
-            End If
+            Using fs As System.IO.FileStream = System.IO.File.OpenRead(path)
+                If IsNothing(fs) = False Then
+                    'デシリアル化してBindingオブジェクトを復元する
+                    datatable = DirectCast(bf.Deserialize(fs), DataTable)
+                    fs.Close()
+                Else
+                    ret = False
+                End If
+            End Using
 
         Catch ex As Exception
             ret = False
@@ -103,14 +104,15 @@ Friend Module ModuleSystemSetting
                 New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
 
             'ファイルを開く
-            Dim fs As System.IO.FileStream = System.IO.File.OpenWrite(path)
-            If IsNothing(fs) = False Then
-                'シリアル化する
-                bf.Serialize(fs, datatable)
-                fs.Close()
-            Else
-                ret = False
-            End If
+            Using fs As System.IO.FileStream = System.IO.File.Create(path)
+                If IsNothing(fs) = False Then
+                    'シリアル化する
+                    bf.Serialize(fs, datatable)
+                    fs.Close()
+                Else
+                    ret = False
+                End If
+            End Using
 
         Catch ex As Exception
             ret = False
@@ -182,18 +184,18 @@ Friend Module ModuleSystemSetting
         m_ReportDataDir = report_dir
         m_PictureDataDir = picture_dir
 
-        '末尾が\で終わってなければ”\”を挿入する
-        If m_TestDataDir.Last() <> "\" Then
-            m_TestDataDir += "\"
-        End If
-        If m_ReportDataDir.Last() <> "\" Then
-            m_ReportDataDir += "\"
-        End If
-        If m_PictureDataDir.Last() <> "\" Then
-            m_PictureDataDir += "\"
-        End If
-
         Try
+            '末尾が\で終わってなければ”\”を挿入する
+            If m_TestDataDir.Last() <> "\" Then
+                m_TestDataDir += "\"
+            End If
+            If m_ReportDataDir.Last() <> "\" Then
+                m_ReportDataDir += "\"
+            End If
+            If m_PictureDataDir.Last() <> "\" Then
+                m_PictureDataDir += "\"
+            End If
+
             'システムファイルを更新する
             Dim datatable As DataTable = GetEmptyDataTable()
             Dim row As DataRow = datatable.NewRow()
@@ -206,7 +208,7 @@ Friend Module ModuleSystemSetting
             If IO.Directory.Exists(m_SystemDataDir) = False Then
                 IO.Directory.CreateDirectory(m_SystemDataDir)
             End If
-            Save(m_SystemDataDir & m_SystemFileName, datatable)
+            ret = Save(m_SystemDataDir & m_SystemFileName, datatable)
 
         Catch ex As Exception
             '失敗

@@ -70,15 +70,17 @@ Module ModuleTestDataManager
     Public Function Load(ByVal path As String, ByRef datatable As DataTable) As Boolean
         Dim bSuccess As Boolean = True
         Try
-            datatable.RemotingFormat = SerializationFormat.Binary
             Dim serializer As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-            Dim fs As System.IO.FileStream = System.IO.File.OpenRead(path)
-            If (IsNothing(fs) = False) Then
-                datatable = serializer.Deserialize(fs)
-                fs.Close()
-            Else
-                bSuccess = False
-            End If
+            serializer.Binder = New DataFileBinder
+            Using fs As System.IO.FileStream = System.IO.File.OpenRead(path)
+                If (IsNothing(fs) = False) Then
+                    datatable = serializer.Deserialize(fs)
+                    datatable.RemotingFormat = SerializationFormat.Binary
+                    fs.Close()
+                Else
+                    bSuccess = False
+                End If
+            End Using
         Catch ex As Exception
             bSuccess = False
         End Try
@@ -93,13 +95,14 @@ Module ModuleTestDataManager
         Try
             datatable.RemotingFormat = SerializationFormat.Binary
             Dim serializer As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
-            Dim fs As System.IO.FileStream = System.IO.File.OpenWrite(path)
-            If (IsNothing(fs) = False) Then
-                serializer.Serialize(fs, datatable)
-                fs.Close()
-            Else
-                bSuccess = False
-            End If
+            Using fs As System.IO.FileStream = System.IO.File.Create(path)
+                If (IsNothing(fs) = False) Then
+                    serializer.Serialize(fs, datatable)
+                    fs.Close()
+                Else
+                    bSuccess = False
+                End If
+            End Using
         Catch ex As Exception
             bSuccess = False
         End Try
@@ -393,7 +396,7 @@ Module ModuleTestDataManager
         End If
         Try
             Dim fs As System.IO.FileStream = _
-                New System.IO.FileStream(url, System.IO.FileMode.Open)
+                New System.IO.FileStream(url, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Try
 
                 fs.Seek(1, IO.SeekOrigin.Begin)

@@ -104,14 +104,23 @@ Public Class MasterDataTests
     Public Sub SystemSettingsAreWrittenAndReadAtTheNextStart()
         StartProgram()
         Dim folder As String = NewFolder()
+        Dim settingsFile As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "MirumirukunSys", "SystemData", "SystemSetting.ssf")
         Try
             Assert.True(ModuleSystemSetting.UpdateSystemFile(folder & "td", folder & "rd", folder & "pd"))
             StartProgram()
             Assert.Equal(folder & "td\", ModuleSystemSetting.TestDataDir)
             Assert.Equal(folder & "rd\", ModuleSystemSetting.ReportDataDir)
             Assert.Equal(folder & "pd\", ModuleSystemSetting.PictureDataDir)
+
+            ' A settings file that cannot be written is reported as not saved.
+            File.Delete(settingsFile)
+            Directory.CreateDirectory(settingsFile)
+            Assert.False(ModuleSystemSetting.UpdateSystemFile(folder & "td", folder & "rd", folder & "pd"))
         Finally
-            File.Delete(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "MirumirukunSys", "SystemData", "SystemSetting.ssf"))
+            If Directory.Exists(settingsFile) Then
+                Directory.Delete(settingsFile)
+            End If
+            File.Delete(settingsFile)
         End Try
     End Sub
 

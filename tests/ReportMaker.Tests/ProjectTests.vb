@@ -61,6 +61,8 @@ Public Class ProjectTests
         ModuleSystemSetting.ReportDataDir = NewFolder()
         RegisterProject("Koji.2")
         Dim before As Integer = ModuleMasterDataManage.GetReportSetting("Koji.2").Tables("配管用途テーブル").Rows.Count
+        ' A folder without report settings is not a project's and is passed over.
+        Directory.CreateDirectory(ModuleSystemSetting.ReportDataDir & "設定なし")
 
         Assert.True(ModuleMasterDataManage.AddNewPipeUse("新用途"))
         Assert.True(ModuleMasterDataManage.AddNewPipeMaterial("新材料"))
@@ -71,6 +73,7 @@ Public Class ProjectTests
         Assert.Equal(materials * types, pipes.Select("配管用途='新用途'").Length)
         Assert.Equal(ModuleMasterDataManage.GetPipeUseMaster().Rows.Count * types, pipes.Select("配管材料='新材料'").Length)
         Assert.Equal(before + materials * types + ModuleMasterDataManage.GetPipeUseMaster().Rows.Count * types, pipes.Rows.Count)
+        Assert.Empty(Directory.GetFiles(ModuleSystemSetting.ReportDataDir & "設定なし"))
     End Sub
 
     <Fact>

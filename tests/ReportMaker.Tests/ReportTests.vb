@@ -124,7 +124,7 @@ Public Class ReportTests
         Dim path As String = NewFolder() & "報告.rdt"
         Assert.True(ModuleReportDataManager.Save(path, report))
 
-        Dim saved As New DataSet
+        Dim saved As DataSet = Nothing
         Assert.True(ModuleReportDataManager.Load(path, saved))
         Dim savedRows As DataTable = saved.Tables("帳票データテーブル")
         Assert.Equal({1, 2}, savedRows.Rows.Cast(Of DataRow)().Select(Function(row) CInt(row("表示順"))))
