@@ -303,7 +303,10 @@ Public Class FormConfirmReportData_PipeUse
             Next
 
         Catch ex As Exception
-
+            ' A test that cannot be grouped would be missing from the report, so none is shown.
+            FormMakingReportImageMessage.CloseSplash()
+            MessageBox.Show("帳票イメージの作成に失敗しました。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
         End Try
 
         Try
@@ -363,8 +366,8 @@ Public Class FormConfirmReportData_PipeUse
                         newRow("データ1_帳票書式別データ2") = row("室・系統")
 
                         ' CStr throws on a DBNull 室・系統, and the outer Catch then ends the method
-                        ' without showing any report. The CDate and CDbl calls below behave the
-                        ' same way.
+                        ' with a message and without showing any report. The CDate and CDbl calls
+                        ' below behave the same way.
                         Dim roomName As String = CStr(row("室・系統"))
                         Dim roomNameStringLen = roomName.Length ''半角全角文字数を数える
                         If roomNameStringLen < 13 Then
@@ -684,8 +687,10 @@ Public Class FormConfirmReportData_PipeUse
             AddHandler formReportImage.FormClosed, AddressOf ReportImageClosed
 
             formReportImage.ShowDialog()
+            formReportImage.Dispose()
         Catch ex As Exception
-
+            FormMakingReportImageMessage.CloseSplash()
+            MessageBox.Show("帳票イメージの作成に失敗しました。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
@@ -715,12 +720,12 @@ Public Class FormConfirmReportData_PipeUse
         If PipeUseComboBox.SelectedIndex >= 0 Then
             Dim dataRowView As DataRowView = PipeUseComboBox.SelectedItem
             ' The distinct tables have a single column, so ItemArray(0) is the selected value.
-            usetype = dataRowView.Row.ItemArray(0).ToString
+            usetype = dataRowView.Row.ItemArray(0).ToString.Replace("'", "''")
         End If
 
         If BuildingTypeComboBox.SelectedIndex >= 0 Then
             Dim dataRowView As DataRowView = BuildingTypeComboBox.SelectedItem
-            buildingtype = dataRowView.Row.ItemArray(0).ToString
+            buildingtype = dataRowView.Row.ItemArray(0).ToString.Replace("'", "''")
         End If
 
         ' DefaultView is shared: the grid, Up, Down and header sorting all set the filter or sort
@@ -802,12 +807,11 @@ Public Class FormConfirmReportData_PipeUse
                         Dim testTimeString As String = ""
 
                         ' The detail pane splits differently from the report and CSV. Over 60
-                        ' minutes becomes whole hours by integer division, so 90 shows 1時間 and 60
-                        ' shows 60分.
+                        ' minutes becomes hours, so 90 shows 1.5時間 and 60 shows 60分.
                         If testTimeSetting = 0 Then
                             testTimeString = "フリー"
                         ElseIf testTimeSetting > 60 Then
-                            testTimeString = (testTimeSetting \ 60).ToString & "時間"
+                            testTimeString = (testTimeSetting / 60).ToString & "時間"
                         Else
                             testTimeString = testTimeSetting.ToString & "分"
                         End If
@@ -817,9 +821,8 @@ Public Class FormConfirmReportData_PipeUse
                         ResultLabel.Text = dataRow("機器判定")
 
 
-                        ' DirectCast throws when データ is DBNull, so the pane update stops here for
-                        ' such rows.
-                        Dim byteData() As Byte = DirectCast(dataRow("データ"), Byte())
+                        ' TryCast gives Nothing for a DBNull データ, so such rows still fill the pane.
+                        Dim byteData() As Byte = TryCast(dataRow("データ"), Byte())
 
                         If dataRow("試験種別") = "水圧" Then
 
@@ -903,6 +906,7 @@ Public Class FormConfirmReportData_PipeUse
                         Dim cv As New System.Drawing.ImageConverter()
                         dataRow("写真") = CType(cv.ConvertTo(bitmap, GetType(Byte())), Byte())
                         dataRow("写真有無") = "有"
+                        m_SaveFlag = False
 
                     End If
                 End If
@@ -910,6 +914,7 @@ Public Class FormConfirmReportData_PipeUse
             '==========
 
         Catch ex As Exception
+            MessageBox.Show("写真の読み込みに失敗しました。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
 
@@ -962,6 +967,7 @@ Public Class FormConfirmReportData_PipeUse
                 If IsNothing(dataRow) = False Then
                     dataRow("写真") = DBNull.Value
                     dataRow("写真有無") = ""
+                    m_SaveFlag = False
 
                 End If
             End If
@@ -983,6 +989,10 @@ Public Class FormConfirmReportData_PipeUse
             If IsNothing(rowView) = False Then
                 Dim dataRow As DataRow = rowView.Row
                 If IsNothing(dataRow) = False Then
+                    ' Showing another row's note writes back the same text, which is no edit.
+                    If dataRow("備考").ToString() <> NoteTextBox.Text Then
+                        m_SaveFlag = False
+                    End If
                     dataRow("備考") = NoteTextBox.Text
                     If NoteTextBox.Text <> "" Then
                         dataRow("備考有無") = "有"
@@ -1085,8 +1095,8 @@ Public Class FormConfirmReportData_PipeUse
                                 End If
                             End If
                         Next
+                        Call ModuleTestDataManager.Save(test_data_file_path, source_test_table)
                     End If
-                    Call ModuleTestDataManager.Save(test_data_file_path, source_test_table)
                 Catch ex As Exception
 
                 End Try
@@ -1155,103 +1165,104 @@ Public Class FormConfirmReportData_PipeUse
             End If
 
             Try
-                Dim writer As StreamWriter = New StreamWriter(sfDialog.FileName, False, Encoding.GetEncoding("shift_jis"))
-                '項目名
-                writer.WriteLine("工事名称,工事会社,工事会社責任者,試験会社,試験会社責任者," & _
-                                 "棟・工区・建物用途,配管用途,試験種別,室・系統,接合種別," & _
-                                 "配管材料,配管延長,接合数,漏れ箇所,試験開始日時," & _
-                                 "判定基準,最終合否,試験担当者,試験時間,開始圧力," & _
-                                 "終止圧力,水位変化,試験器シリアル,備考")
+                Using writer As StreamWriter = New StreamWriter(sfDialog.FileName, False, Encoding.GetEncoding("shift_jis"))
+                    '項目名
+                    writer.WriteLine("工事名称,工事会社,工事会社責任者,試験会社,試験会社責任者," & _
+                                     "棟・工区・建物用途,配管用途,試験種別,室・系統,接合種別," & _
+                                     "配管材料,配管延長,接合数,漏れ箇所,試験開始日時," & _
+                                     "判定基準,最終合否,試験担当者,試験時間,開始圧力," & _
+                                     "終止圧力,水位変化,試験器シリアル,備考")
 
 
-                '工事情報（工事名称、工事会社、工事会社責任者、試験会社、試験会社責任者）
-                Dim constractionName As String = ""
-                Dim testTable As DataTable = m_ReportDataSet.Tables("工事情報テーブル")
-                If testTable.Rows.Count > 0 Then
-                    constractionName = testTable.Rows(0)("工事名称") + ","
-                    constractionName = constractionName + (testTable.Rows(0)("工事会社") + ",")
-                    constractionName = constractionName + (testTable.Rows(0)("工事会社責任者") + ",")
-                    constractionName = constractionName + (testTable.Rows(0)("試験会社") + ",")
-                    constractionName = constractionName + (testTable.Rows(0)("試験会社責任者") + ",")
-                End If
+                    '工事情報（工事名称、工事会社、工事会社責任者、試験会社、試験会社責任者）
+                    Dim constractionName As String = ""
+                    Dim testTable As DataTable = m_ReportDataSet.Tables("工事情報テーブル")
+                    If testTable.Rows.Count > 0 Then
+                        constractionName = ToCsvField(testTable.Rows(0)("工事名称")) + ","
+                        constractionName = constractionName + (ToCsvField(testTable.Rows(0)("工事会社")) + ",")
+                        constractionName = constractionName + (ToCsvField(testTable.Rows(0)("工事会社責任者")) + ",")
+                        constractionName = constractionName + (ToCsvField(testTable.Rows(0)("試験会社")) + ",")
+                        constractionName = constractionName + (ToCsvField(testTable.Rows(0)("試験会社責任者")) + ",")
+                    End If
 
-                'データ項目名リスト
-                Dim nameCollection As New System.Collections.Specialized.StringCollection
-                ' The order must match the header line after the five construction fields, one
-                ' name per header column. 漏水数 fills 漏れ箇所, 判定指数 fills 判定基準, 測定時間設定 fills 試験時間, and
-                ' 初圧 and 終圧 fill 開始圧力 and 終止圧力.
-                nameCollection.Add("棟・工区・建物用途")
-                nameCollection.Add("配管用途")
-                nameCollection.Add("試験種別")
-                nameCollection.Add("室・系統")
-                nameCollection.Add("接合種別")
-                nameCollection.Add("配管材料")
-                nameCollection.Add("配管延長m")
-                nameCollection.Add("接合数")
-                nameCollection.Add("漏水数")
-                nameCollection.Add("試験開始時刻")
-                nameCollection.Add("判定指数")
-                nameCollection.Add("最終合否")
-                nameCollection.Add("試験担当者")
-                nameCollection.Add("測定時間設定")
-                nameCollection.Add("初圧")
-                nameCollection.Add("終圧")
-                nameCollection.Add("水位変化")
-                nameCollection.Add("試験機シリアル")
-                nameCollection.Add("備考")
+                    'データ項目名リスト
+                    Dim nameCollection As New System.Collections.Specialized.StringCollection
+                    ' The order must match the header line after the five construction fields, one
+                    ' name per header column. 漏水数 fills 漏れ箇所, 判定指数 fills 判定基準, 測定時間設定 fills 試験時間, and
+                    ' 初圧 and 終圧 fill 開始圧力 and 終止圧力.
+                    nameCollection.Add("棟・工区・建物用途")
+                    nameCollection.Add("配管用途")
+                    nameCollection.Add("試験種別")
+                    nameCollection.Add("室・系統")
+                    nameCollection.Add("接合種別")
+                    nameCollection.Add("配管材料")
+                    nameCollection.Add("配管延長m")
+                    nameCollection.Add("接合数")
+                    nameCollection.Add("漏水数")
+                    nameCollection.Add("試験開始時刻")
+                    nameCollection.Add("判定指数")
+                    nameCollection.Add("最終合否")
+                    nameCollection.Add("試験担当者")
+                    nameCollection.Add("測定時間設定")
+                    nameCollection.Add("初圧")
+                    nameCollection.Add("終圧")
+                    nameCollection.Add("水位変化")
+                    nameCollection.Add("試験機シリアル")
+                    nameCollection.Add("備考")
 
 
-                'データ
-                Dim reportDataRow As DataRow
-                ' Every row of the table is written in table order. This includes rows the grid
-                ' filter hides, and the order is not 表示順.
-                For Each reportDataRow In m_ReportDataSet.Tables("帳票データテーブル").Rows
-                    ' Without a construction row the prefix is empty, so each line has five fewer
-                    ' fields than the header. Every line ends with a trailing comma.
-                    Dim dataString As String = constractionName
-                    Dim dataName As String
-                    For Each dataName In nameCollection
-                        If IsDBNull(reportDataRow(dataName)) = False Then
-                            If dataName = "試験開始時刻" Then
-                                dataString = dataString & CDate(reportDataRow(dataName)).ToString("yyyy/MM/dd HH:mm") & ","
-                            ElseIf dataName = "判定指数" Then
-                                ' Written with ToString and a leading minus, unlike the report.
-                                ' 2.5 gives "-2.5%", and 0 gives "-0%" or "-0mm" rather than a
-                                ' dash.
-                                dataString = dataString & "-" & reportDataRow(dataName).ToString
-                                If reportDataRow("試験種別") = "水圧" Then
-                                    dataString = dataString & "%,"
-                                Else
-                                    dataString = dataString & "mm,"
-                                End If
-                            ElseIf dataName = "測定時間設定" Then
-
-                                Dim testTimeSetting As Integer = CInt(reportDataRow(dataName))
-                                If testTimeSetting = 0 Then '' フリー
-                                    dataString = dataString & "フリー,"
-                                Else
-                                    If testTimeSetting < 120 Then
-                                        dataString = dataString & testTimeSetting.ToString & "分,"
+                    'データ
+                    Dim reportDataRow As DataRow
+                    ' Every row of the table is written in table order. This includes rows the grid
+                    ' filter hides, and the order is not 表示順.
+                    For Each reportDataRow In m_ReportDataSet.Tables("帳票データテーブル").Rows
+                        ' Without a construction row the prefix is empty, so each line has five fewer
+                        ' fields than the header. Every line ends with a trailing comma.
+                        Dim dataString As String = constractionName
+                        Dim dataName As String
+                        For Each dataName In nameCollection
+                            If IsDBNull(reportDataRow(dataName)) = False Then
+                                If dataName = "試験開始時刻" Then
+                                    dataString = dataString & CDate(reportDataRow(dataName)).ToString("yyyy/MM/dd HH:mm") & ","
+                                ElseIf dataName = "判定指数" Then
+                                    ' Written with ToString and a leading minus, unlike the report.
+                                    ' 2.5 gives "-2.5%", and 0 gives "-0%" or "-0mm" rather than a
+                                    ' dash.
+                                    dataString = dataString & "-" & reportDataRow(dataName).ToString
+                                    If reportDataRow("試験種別") = "水圧" Then
+                                        dataString = dataString & "%,"
                                     Else
-                                        ' Integer division here, so 150 minutes is written as 2時間
-                                        ' while the report page shows 2.5時間.
-                                        dataString = dataString & (testTimeSetting \ 60).ToString & "時間,"
+                                        dataString = dataString & "mm,"
                                     End If
+                                ElseIf dataName = "測定時間設定" Then
+
+                                    Dim testTimeSetting As Integer = CInt(reportDataRow(dataName))
+                                    If testTimeSetting = 0 Then '' フリー
+                                        dataString = dataString & "フリー,"
+                                    Else
+                                        If testTimeSetting < 120 Then
+                                            dataString = dataString & testTimeSetting.ToString & "分,"
+                                        Else
+                                            ' 150 minutes is written as 2.5時間, as on the report page.
+                                            dataString = dataString & (testTimeSetting / 60).ToString & "時間,"
+                                        End If
+                                    End If
+
+                                Else
+                                ' Quoted, so a comma or line break in a note or name stays in its field.
+                                dataString = dataString & ToCsvField(reportDataRow(dataName)) & ","
                                 End If
-
                             Else
-                            dataString = dataString & reportDataRow(dataName).ToString & ","
+                                ' An empty field still gets its comma, so the column count stays
+                                ' fixed.
+                                dataString = dataString & ","
                             End If
-                        Else
-                            ' An empty field still gets its comma, so the column count stays
-                            ' fixed.
-                            dataString = dataString & ","
-                        End If
+                        Next
+                        writer.WriteLine(dataString)
                     Next
-                    writer.WriteLine(dataString)
-                Next
 
-                writer.Close()
+                    writer.Close()
+                End Using
                 MessageBox.Show("保存しました。")
             Catch ex As Exception
                 MessageBox.Show("保存に失敗しました。" & vbCrLf & "指定したファイルが他のアプリケーションで開かれていか調べて下さい。")
@@ -1527,6 +1538,7 @@ Public Class FormConfirmReportData_PipeUse
                     Dim dataRow As DataRow = rowView.Row
                     If IsNothing(dataRow) = False Then
                         m_ReportDataSet.Tables("帳票データテーブル").Rows.Remove(dataRow)
+                        m_SaveFlag = False
                     End If
                 End If
             End If

@@ -391,7 +391,10 @@ Public Class FormConfirmReportData_Room
                 End If
             Next
         Catch ex As Exception
-
+            ' A test that cannot be grouped would be missing from the report, so none is shown.
+            FormMakingReportImageMessage.CloseSplash()
+            MessageBox.Show("帳票イメージの作成に失敗しました。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
         End Try
 
         'データテーブル毎に帳票データを作成：４件で１ページ
@@ -752,11 +755,13 @@ Public Class FormConfirmReportData_Room
             AddHandler form_image.FormClosed, AddressOf ReportImageClosed
 
             ' Shown modally. Any exception while building pages or showing the form ends in the
-            ' empty Catch with no message.
+            ' Catch, which closes the waiting message and tells the user.
             form_image.ShowDialog()
+            form_image.Dispose()
 
         Catch ex As Exception
-
+            FormMakingReportImageMessage.CloseSplash()
+            MessageBox.Show("帳票イメージの作成に失敗しました。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
     End Sub
@@ -942,12 +947,12 @@ Public Class FormConfirmReportData_Room
                         Dim test_time As Integer = CType(data_row("測定時間設定"), Integer)
                         Dim test_time_str As String = ""
 
-                        ' The panel shows whole hours above 60 minutes, using integer division. 90
-                        ' shows "1時間" here, while the report shows "90分" for the same row.
+                        ' The panel shows hours above 60 minutes: 90 shows "1.5時間" here, while the
+                        ' report shows "90分" for the same row.
                         If test_time = 0 Then
                             test_time_str = "フリー"
                         ElseIf test_time > 60 Then
-                            test_time_str = (test_time \ 60).ToString() & "時間"
+                            test_time_str = (test_time / 60).ToString() & "時間"
                         Else
                             test_time_str = test_time.ToString() & "分"
                         End If
@@ -959,7 +964,7 @@ Public Class FormConfirmReportData_Room
                         ResultLabel.Text = CType(data_row("機器判定"), String)
 
                         Dim data_bytes() As Byte
-                        data_bytes = CType(data_row("データ"), Byte())
+                        data_bytes = TryCast(data_row("データ"), Byte())
 
                         '開始圧力をセット
                         If data_row("試験種別") = "水圧" Then
@@ -1068,12 +1073,13 @@ Public Class FormConfirmReportData_Room
 
                         '競合対応用：2002/06/21
                         data_row("写真有無") = "有"
+                        m_SaveFlag = False
                     End If
                 End If
             End If
 
         Catch
-
+            MessageBox.Show("写真の読み込みに失敗しました。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
         End Try
 
@@ -1186,6 +1192,7 @@ Public Class FormConfirmReportData_Room
 
                     '競合対応用:2002/06/21()
                     data_row("写真有無") = ""
+                    m_SaveFlag = False
 
 
                 End If
@@ -1215,6 +1222,10 @@ Public Class FormConfirmReportData_Room
                 data_row = row_view.Row
 
                 If IsNothing(data_row) <> True Then
+                    ' Showing another row's note writes back the same text, which is no edit.
+                    If data_row("備考").ToString() <> NoteTextBox.Text Then
+                        m_SaveFlag = False
+                    End If
                     '備考をデータとしてセットする
                     data_row("備考") = NoteTextBox.Text
 
@@ -1374,9 +1385,9 @@ Public Class FormConfirmReportData_Room
 
                             End If
                         Next
-                    End If
 
-                    ModuleTestDataManager.Save(filepath, testdatatable)
+                        ModuleTestDataManager.Save(filepath, testdatatable)
+                    End If
 
                 Catch
 
@@ -1470,103 +1481,102 @@ Public Class FormConfirmReportData_Room
             End If
 
             Try
-                Dim writer As StreamWriter
                 ' Writes Shift_JIS and overwrites any existing file.
-                writer = New StreamWriter(sfd.FileName, False, System.Text.Encoding.GetEncoding("shift_jis"))
+                Using writer As StreamWriter = New StreamWriter(sfd.FileName, False, System.Text.Encoding.GetEncoding("shift_jis"))
 
 
-                'headder
-                writer.WriteLine("工事名称,工事会社,工事会社責任者,試験会社,試験会社責任者,棟・工区・建物用途,配管用途,試験種別,室・系統,接合種別,配管材料,配管延長,接合数,漏れ箇所,試験開始日時,判定基準,最終合否,試験担当者,試験時間,開始圧力,終止圧力,水位変化,試験器シリアル,備考")
+                    'headder
+                    writer.WriteLine("工事名称,工事会社,工事会社責任者,試験会社,試験会社責任者,棟・工区・建物用途,配管用途,試験種別,室・系統,接合種別,配管材料,配管延長,接合数,漏れ箇所,試験開始日時,判定基準,最終合否,試験担当者,試験時間,開始圧力,終止圧力,水位変化,試験器シリアル,備考")
 
-                '工事情報の取得
-                Dim info_string As String = ""
-                Dim tb As DataTable
-                tb = m_ReportDataSet.Tables("工事情報テーブル")
-                ' Without a project row the five project fields are left out entirely, so every
-                ' data line is five fields shorter than the header.
-                If tb.Rows.Count > 0 Then
-                    info_string = tb.Rows(0).Item("工事名称") + ","
-                    info_string += tb.Rows(0).Item("工事会社") + ","
-                    info_string += tb.Rows(0).Item("工事会社責任者") + ","
-                    info_string += tb.Rows(0).Item("試験会社") + ","
-                    info_string += tb.Rows(0).Item("試験会社責任者") + ","
-                End If
+                    '工事情報の取得
+                    Dim info_string As String = ""
+                    Dim tb As DataTable
+                    tb = m_ReportDataSet.Tables("工事情報テーブル")
+                    ' Without a project row the five project fields are left out entirely, so every
+                    ' data line is five fields shorter than the header.
+                    If tb.Rows.Count > 0 Then
+                        info_string = ToCsvField(tb.Rows(0).Item("工事名称")) + ","
+                        info_string += ToCsvField(tb.Rows(0).Item("工事会社")) + ","
+                        info_string += ToCsvField(tb.Rows(0).Item("工事会社責任者")) + ","
+                        info_string += ToCsvField(tb.Rows(0).Item("試験会社")) + ","
+                        info_string += ToCsvField(tb.Rows(0).Item("試験会社責任者")) + ","
+                    End If
 
-                'データの取得
-                Dim column As New Specialized.StringCollection
-                ' This list must stay in the header's order after the five project fields. Each
-                ' entry writes exactly one field ending in a comma, so data lines end with a
-                ' trailing comma that the header does not have.
-                column.Add("棟・工区・建物用途")
-                column.Add("配管用途")
-                column.Add("試験種別")
-                column.Add("室・系統")
-                column.Add("接合種別")
-                column.Add("配管材料")
-                column.Add("配管延長m")
-                column.Add("接合数")
-                column.Add("漏水数")
-                column.Add("試験開始時刻")
-                column.Add("判定指数")
-                column.Add("最終合否")
-                column.Add("試験担当者")
-                column.Add("測定時間設定")
-                column.Add("初圧")
-                column.Add("終圧")
-                column.Add("水位変化")
-                column.Add("試験機シリアル")
-                column.Add("備考")
+                    'データの取得
+                    Dim column As New Specialized.StringCollection
+                    ' This list must stay in the header's order after the five project fields. Each
+                    ' entry writes exactly one field ending in a comma, so data lines end with a
+                    ' trailing comma that the header does not have.
+                    column.Add("棟・工区・建物用途")
+                    column.Add("配管用途")
+                    column.Add("試験種別")
+                    column.Add("室・系統")
+                    column.Add("接合種別")
+                    column.Add("配管材料")
+                    column.Add("配管延長m")
+                    column.Add("接合数")
+                    column.Add("漏水数")
+                    column.Add("試験開始時刻")
+                    column.Add("判定指数")
+                    column.Add("最終合否")
+                    column.Add("試験担当者")
+                    column.Add("測定時間設定")
+                    column.Add("初圧")
+                    column.Add("終圧")
+                    column.Add("水位変化")
+                    column.Add("試験機シリアル")
+                    column.Add("備考")
 
-                ' Exports every row of the table in stored order, regardless of the grid filter,
-                ' 選択 and 表示順.
-                For Each row As DataRow In m_ReportDataSet.Tables("帳票データテーブル").Rows
+                    ' Exports every row of the table in stored order, regardless of the grid filter,
+                    ' 選択 and 表示順.
+                    For Each row As DataRow In m_ReportDataSet.Tables("帳票データテーブル").Rows
 
-                    Dim str As String = info_string
+                        Dim str As String = info_string
 
-                    Dim col As String
-                    For Each col In column
-                        If IsDBNull(row(col)) = False Then
+                        Dim col As String
+                        For Each col In column
+                            If IsDBNull(row(col)) = False Then
 
-                            If col = "試験開始時刻" Then
-                                '試験日時
-                                str &= CType(row(col), Date).ToString("yyyy/MM/dd HH:mm") & ","
-                            ElseIf col = "判定指数" Then
-                                '判定基準
-                                str &= "-" & row(col).ToString()
-                                ' Example: 判定指数 5 gives "-5%," on a 水圧 row and "-5mm," otherwise,
-                                ' without the report's one-decimal format.
-                                If row("試験種別") = "水圧" Then
-                                    str &= "%,"
+                                If col = "試験開始時刻" Then
+                                    '試験日時
+                                    str &= CType(row(col), Date).ToString("yyyy/MM/dd HH:mm") & ","
+                                ElseIf col = "判定指数" Then
+                                    '判定基準
+                                    str &= "-" & row(col).ToString()
+                                    ' Example: 判定指数 5 gives "-5%," on a 水圧 row and "-5mm," otherwise,
+                                    ' without the report's one-decimal format.
+                                    If row("試験種別") = "水圧" Then
+                                        str &= "%,"
+                                    Else
+                                        str &= "mm,"
+                                    End If
+                                ElseIf col = "測定時間設定" Then
+                                    '試験時間
+
+                                    Dim tt As Integer = CType(row(col), Integer)
+                                    ' Hours from 120 minutes: 150 gives "2.5時間", as in the report.
+                                    If tt = 0 Then
+                                        str &= "フリー,"
+                                    ElseIf tt < 120 Then
+                                        str &= tt.ToString() & "分,"
+                                    Else
+                                        str &= (tt / 60).ToString & "時間,"
+                                    End If
                                 Else
-                                    str &= "mm,"
-                                End If
-                            ElseIf col = "測定時間設定" Then
-                                '試験時間
-
-                                Dim tt As Integer = CType(row(col), Integer)
-                                ' Whole hours by integer division from 120 minutes: 150 gives
-                                ' "2時間" here but "2.5時間" in the report.
-                                If tt = 0 Then
-                                    str &= "フリー,"
-                                ElseIf tt < 120 Then
-                                    str &= tt.ToString() & "分,"
-                                Else
-                                    str &= (tt \ 60).ToString & "時間,"
+                                    ' Quoted, so a comma or line break in a note or name stays in its field.
+                                    str &= ToCsvField(row(col)) & ","
                                 End If
                             Else
-                                ' Values are written as they are, without quoting.
-                                str &= row(col).ToString() & ","
+                                str &= ","
                             End If
-                        Else
-                            str &= ","
-                        End If
+
+                        Next
+
+                        writer.WriteLine(str)
 
                     Next
-
-                    writer.WriteLine(str)
-
-                Next
-                writer.Close()
+                    writer.Close()
+                End Using
                 MessageBox.Show("保存しました。")
             Catch ex As Exception
                 ' Any failure ends with this message, not only a file held open elsewhere.
@@ -1957,6 +1967,7 @@ Public Class FormConfirmReportData_Room
                     If IsNothing(data_row) <> True Then
                         '帳票データテーブルから選択された行を削除
                         m_ReportDataSet.Tables("帳票データテーブル").Rows.Remove(data_row)
+                        m_SaveFlag = False
                     End If
                 End If
             End If

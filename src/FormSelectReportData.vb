@@ -104,6 +104,7 @@ Public Class FormSelectReportData
             Dim row = m_ReportDataSet.Tables("帳票タイトルテーブル").NewRow()
             row("帳票タイトル") = DataSelectForm.ReportTitle
             m_ReportDataSet.Tables("帳票タイトルテーブル").Rows.Add(row)
+            DataSelectForm.Dispose()
 
             Me.Visible = True
 
@@ -131,6 +132,7 @@ Public Class FormSelectReportData
             Dim row = m_ReportDataSet.Tables("帳票タイトルテーブル").NewRow()
             row("帳票タイトル") = DataSelectForm.ReportTitle
             m_ReportDataSet.Tables("帳票タイトルテーブル").Rows.Add(row)
+            DataSelectForm.Dispose()
 
             Me.Visible = True
 
@@ -331,7 +333,8 @@ Public Class FormSelectReportData
         Dim room_type_keyword As String
         Dim pipe_use_keyword As String
 
-        ' One failing record ends the loop, and rows converted before it stay in the table.
+        ' One failing record ends the loop with a message, and rows converted before it stay in the
+        ' table.
         Try
             For Each row As DataRow In testdata_table.Rows
 
@@ -468,7 +471,7 @@ Public Class FormSelectReportData
             Next
 
         Catch ex As Exception
-
+            MessageBox.Show("試験データファイルの読み込みに失敗しました。")
         End Try
 
     End Sub
@@ -716,6 +719,7 @@ Public Class FormSelectReportData
         ' non-master value. With no rows nothing happens.
         For index = 0 To row_count - 1
             Dim cba4 As DataGridViewComboBoxCell = DataGridView1.Rows(index).Cells("Column4")
+            cba4.Items.Clear()
             Dim bdt = ModuleMasterDataManage.GetBuildingTypeMaster()
             For Each row In bdt.Rows
                 cba4.Items.Add(CStr(row("名称")))
@@ -727,6 +731,7 @@ Public Class FormSelectReportData
             End If
 
             Dim cba5 As DataGridViewComboBoxCell = DataGridView1.Rows(index).Cells("Column5")
+            cba5.Items.Clear()
             Dim rt = ModuleMasterDataManage.GetRoomTypeMaster()
             For Each row In rt.Rows
                 cba5.Items.Add(CStr(row("名称")))
@@ -736,6 +741,7 @@ Public Class FormSelectReportData
             End If
 
             Dim cba6 As DataGridViewComboBoxCell = DataGridView1.Rows(index).Cells("Column6")
+            cba6.Items.Clear()
             Dim pu = ModuleMasterDataManage.GetPipeUseMaster()
             For Each row In pu.Rows
                 cba6.Items.Add(CStr(row("名称")))
@@ -745,6 +751,7 @@ Public Class FormSelectReportData
             End If
 
             Dim cb9 As DataGridViewComboBoxCell = DataGridView1.Rows(index).Cells("Column9")
+            cb9.Items.Clear()
             Dim userdata = ModuleMasterDataManage.GetUserIdMaster()
             For Each row In userdata.Rows
                 cb9.Items.Add(CStr(row("名前")))

@@ -170,4 +170,13 @@ Friend Module ModuleReportDataManager
 
         Return ret
     End Function
+    ''' <summary>
+    ''' CSVの1項目を作る
+    ''' </summary>
+    ''' <param name="value">項目の値</param>
+    ''' <returns>"で囲み、中の"を""にした文字列</returns>
+    ''' <remarks>カンマや改行を含む備考や名称も1項目のまま読めるようにする</remarks>
+    Public Function ToCsvField(ByVal value As Object) As String
+        Return """" & value.ToString().Replace("""", """""") & """"
+    End Function
 End Module

@@ -44,7 +44,7 @@ Public Class ReportTests
     ''' <summary>
     ''' Shows the confirm screen, picks a title and presses 帳票表示; returns the preview's pages.
     ''' </summary>
-    Private Function Preview(ByVal form As Form) As DataTable
+    Private Function Preview(ByVal form As Form, Optional ByVal messages As List(Of String) = Nothing) As DataTable
         Using answers As New MessageAnswerer
             form.Show()
             Application.DoEvents()
@@ -52,6 +52,9 @@ Public Class ReportTests
             CType(form.Controls.Find("TitleComboBox", False)(0), ComboBox).SelectedIndex = 0
             CallPrivate(form, "DispReportButton_Click", form, EventArgs.Empty)
             Assert.Contains("帳票データが保存されていません。" & vbCrLf & "帳票表示後、データの保存を忘れないようご注意ください。", answers.Messages)
+            If messages IsNot Nothing Then
+                messages.AddRange(answers.Messages)
+            End If
             Return answers.Pages
         End Using
     End Function
@@ -143,6 +146,10 @@ Public Class ReportTests
         Dim path As String = NewFolder() & "満水.tdt"
         Assert.True(ModuleTestDataManager.Save(path, tests))
         fullWaterRow("試験データファイルパス") = path
+        ' The 水圧 record's file cannot be read, and is left as it is.
+        Dim broken As String = NewFolder() & "壊れた.tdt"
+        File.WriteAllText(broken, "壊れた")
+        report.Tables("帳票データテーブル").Select("試験種別='水圧'")(0)("試験データファイルパス") = broken
 
         Using form As New FormConfirmReportData_PipeUse(report)
             form.Show()
@@ -155,6 +162,71 @@ Public Class ReportTests
 
         Assert.True(ModuleTestDataManager.Load(path, tests))
         Assert.Equal("○", tests.Rows(0)("帳票"))
+        Assert.Equal("壊れた", File.ReadAllText(broken))
+    End Sub
+
+    <Fact>
+    Public Sub AReportThatCannotBeBuiltIsReportedAndNoneIsShown()
+        Dim report As DataSet = ReportRows(WaterPressure, FullWater)
+        Dim rows As DataTable = report.Tables("帳票データテーブル")
+        ' A record without its start time cannot be put on a page.
+        rows.Rows(0)("試験開始時刻") = DBNull.Value
+        For Each form As Form In {New FormConfirmReportData_Room(report.Copy()), New FormConfirmReportData_PipeUse(report.Copy())}
+            Dim messages As New List(Of String)
+            Using form
+                Assert.Null(Preview(form, messages))
+            End Using
+            Assert.Contains("帳票イメージの作成に失敗しました。", messages)
+            Assert.Null(FormMakingReportImageMessage.Form)
+        Next
+
+        ' A record without its pipe use cannot be grouped, and no report leaves it out.
+        rows.Rows(0)("試験開始時刻") = New DateTime(2026, 12, 1, 10, 0, 0)
+        rows.Rows(1)("配管用途") = DBNull.Value
+        Dim pipeMessages As New List(Of String)
+        Using form As New FormConfirmReportData_PipeUse(report)
+            Assert.Null(Preview(form, pipeMessages))
+        End Using
+        Assert.Contains("帳票イメージの作成に失敗しました。", pipeMessages)
+    End Sub
+
+    <Fact>
+    Public Sub EditsAfterASaveAreUnsaved()
+        Dim report As DataSet = ReportRows(WaterPressure, FullWater)
+        report.Tables("帳票データテーブル").Rows(0)("備考") = "一"
+        report.Tables("帳票データテーブル").Rows(1)("備考") = "二"
+        Using form As New FormConfirmReportData_Room(report), answers As New MessageAnswerer
+            form.Show()
+            Application.DoEvents()
+            Dim grid As DataGridView = form.DataGridView1
+            ' As after 保存.
+            SetPrivate(form, "m_SaveFlag", True)
+            ' Showing another row's note is no edit.
+            grid.CurrentCell = grid.Rows(1).Cells("Column1")
+            grid.CurrentCell = grid.Rows(0).Cells("Column1")
+            Assert.True(form.IsSave)
+            form.NoteTextBox.Text = "漏れなし"
+            Assert.False(form.IsSave)
+
+            SetPrivate(form, "m_SaveFlag", True)
+            grid.Rows(0).Selected = True
+            CallPrivate(form, "DeleteButton_Click", form, EventArgs.Empty)
+            Assert.Equal(1, CType(GetPrivate(form, "m_ReportDataSet"), DataSet).Tables("帳票データテーブル").Rows.Count)
+            Assert.False(form.IsSave)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ARecordThatCannotBeConvertedIsReported()
+        Dim drive As String = ""
+        Dim tests As DataTable = ReadCollector(drive, WaterPressure, FullWater)
+        tests.Rows(1)("担当者ID") = DBNull.Value
+        Using form As New FormSelectReportData(NewProject()), answers As New MessageAnswerer
+            form.Show()
+            Application.DoEvents()
+            CallPrivate(form, "ConvertTestDataToReportData", tests, drive & "試験.tdt")
+            Assert.Equal({"試験データファイルの読み込みに失敗しました。"}, answers.Messages)
+        End Using
     End Sub
 
     <Fact>
