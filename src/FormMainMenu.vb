@@ -51,6 +51,7 @@ Public Class FormMainMenu
         Me.Visible = False
         Dim frm As New FormGetData
         frm.ShowDialog()
+        frm.Dispose()
         Me.Visible = True
     End Sub
 
@@ -59,6 +60,7 @@ Public Class FormMainMenu
         Me.Visible = False
         Dim frm As New FormMainteData
         frm.ShowDialog()
+        frm.Dispose()
         Me.Visible = True
     End Sub
 
@@ -67,6 +69,7 @@ Public Class FormMainMenu
         Me.Visible = False
         Dim frm As New FormSelectConstraction
         frm.ShowDialog()
+        frm.Dispose()
         Me.Visible = True
     End Sub
 
@@ -75,6 +78,7 @@ Public Class FormMainMenu
         Me.Visible = False
         Dim frm As New FormResistMasterData(False)
         frm.ShowDialog()
+        frm.Dispose()
         Me.Visible = True
     End Sub
 
@@ -84,6 +88,7 @@ Public Class FormMainMenu
         Me.Visible = False
         Dim frm As New FormFileManage
         frm.ShowDialog()
+        frm.Dispose()
         Me.Visible = True
     End Sub
 
@@ -98,6 +103,7 @@ Public Class FormMainMenu
         Me.Visible = False
         Dim frm As New FormSystemSetting
         frm.ShowDialog()
+        frm.Dispose()
         Me.Visible = True
     End Sub
 

@@ -142,11 +142,14 @@ Public Class FormMainteData
             FormMakingReportImageMessage.ShowSplash("試験データ削除中・・・", "収集器の試験データを削除しています。" & vbCrLf & _
                                                     "しばらくお待ちください。")
 
-            ' The whole pass is repeated until no delete throws. File.Delete does not throw for a
-            ' file already gone, so rows removed in an earlier pass succeed on retry.
+            ' The whole pass is repeated until no delete throws, three passes at most. File.Delete
+            ' does not throw for a file already gone, so rows removed in an earlier pass succeed on
+            ' retry.
+            Dim deletePass As Integer = 0
             Do
 
                 deleteResult = True
+                deletePass += 1
 
                 Dim dr As DataRow
 
@@ -155,18 +158,17 @@ Public Class FormMainteData
                     ' The "index" column holds the file path that is deleted.
                     Dim FileIndex As String = dr("index")
                     Dim FilePath As String = "TKR10S"
-                    Dim FileList As String() = IO.Directory.GetFiles(m_DeviceDrive & FilePath)
 
                     Try
+                        Dim FileList As String() = IO.Directory.GetFiles(m_DeviceDrive & FilePath)
                         IO.File.Delete(FileIndex)
                         Application.DoEvents()
                     Catch ex As Exception
                         deleteResult = False
                     End Try
 
-                    Dim FileList2 As String() = IO.Directory.GetFiles(m_DeviceDrive & FilePath)
-
                     Try
+                        Dim FileList2 As String() = IO.Directory.GetFiles(m_DeviceDrive & FilePath)
                         IO.File.Exists(FileIndex)
                         Application.DoEvents()
                     Catch ex As Exception
@@ -175,7 +177,7 @@ Public Class FormMainteData
 
                 Next
 
-            Loop Until deleteResult = True
+            Loop Until (deleteResult = True) Or (deletePass >= 3)
 
             FormMakingReportImageMessage.CloseSplash()
 
@@ -197,6 +199,19 @@ Public Class FormMainteData
 
                 m_ReadingFlag = False
 
+                If RetBool = False Then
+                    MessageBox.Show("収集器が見つかりませんでした。" & vbCrLf &
+                                    "収集器が正しく接続されているか確認して下さい。",
+                                    "確認",
+                                    MessageBoxButtons.OK,
+                                    MessageBoxIcon.Error)
+                End If
+            Else
+                MessageBox.Show("試験データの削除に失敗しました。" & vbCrLf &
+                                "収集器が正しく接続されているか確認して下さい。",
+                                "確認",
+                                MessageBoxButtons.OK,
+                                MessageBoxIcon.Error)
             End If
 
         End If

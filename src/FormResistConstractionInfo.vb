@@ -141,6 +141,7 @@ Public Class FormResistConstractionInfo
         End If
         Dim dlg As New FormResistReportSetting(m_SelectConstractionName)
         dlg.ShowDialog()
+        dlg.Dispose()
     End Sub
 
     Private Sub ReturnButton_Click(sender As Object, e As EventArgs) Handles ReturnButton.Click
@@ -223,15 +224,14 @@ Public Class FormResistConstractionInfo
             End If
 
 
-            ' The row is added to the working table before the folder is created. A failure below
-            ' exits before the master is written and before the saved state is updated.
+            ' The row is added to the working table only after the folder and its settings are
+            ' made. A failure below exits before the table, the master and the saved state change.
             Dim new_row As DataRow = m_ConstractionInfoTable.NewRow
             new_row("工事名称") = Me.ConstNameTextBox.Text
             new_row("工事会社") = Me.ConstCompanyTextBox.Text
             new_row("工事会社責任者") = Me.ConstChiefTextBox.Text
             new_row("試験会社") = Me.TestCompanyTextBox.Text
             new_row("試験会社責任者") = Me.TestChiefTextBox.Text
-            m_ConstractionInfoTable.Rows.Add(new_row)
 
 
             Dim new_folder_name As String = ModuleSystemSetting.ReportDataDir & Me.ConstNameTextBox.Text
@@ -239,7 +239,9 @@ Public Class FormResistConstractionInfo
                 My.Computer.FileSystem.CreateDirectory(new_folder_name)
                 Try
                     Dim ds As DataSet = ModuleMasterDataManage.GetDefaultReportSetting()
-                    ModuleMasterDataManage.UpdateReportSetting(Me.ConstNameTextBox.Text, ds)
+                    If ModuleMasterDataManage.UpdateReportSetting(Me.ConstNameTextBox.Text, ds) = False Then
+                        Throw New System.IO.IOException()
+                    End If
                 Catch ex As Exception
                     MessageBox.Show("デフォルトの帳票設定ファイルの作成に失敗しました。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Exit Sub
@@ -248,6 +250,7 @@ Public Class FormResistConstractionInfo
                 MessageBox.Show("工事情報フォルダの作成に失敗しました。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End Try
+            m_ConstractionInfoTable.Rows.Add(new_row)
             ' This runs after the default settings are written, so the empty pipe-use table from
             ' the defaults is filled from the masters.
             UpdateReportSetting(Me.ConstNameTextBox.Text)
@@ -287,7 +290,6 @@ Public Class FormResistConstractionInfo
             new_row("工事会社責任者") = Me.ConstChiefTextBox.Text
             new_row("試験会社") = Me.TestCompanyTextBox.Text
             new_row("試験会社責任者") = Me.TestChiefTextBox.Text
-            m_ConstractionInfoTable.Rows.Add(new_row)
 
 
             ' Only 帳票設定マスタ.mdf is copied from the source job's folder; no other files in that
@@ -303,7 +305,9 @@ Public Class FormResistConstractionInfo
                                     "デフォルトの帳票設定ファイルを作成します。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Try
                         Dim ds As DataSet = ModuleMasterDataManage.GetDefaultReportSetting()
-                        ModuleMasterDataManage.UpdateReportSetting(Me.ConstNameTextBox.Text, ds)
+                        If ModuleMasterDataManage.UpdateReportSetting(Me.ConstNameTextBox.Text, ds) = False Then
+                            Throw New System.IO.IOException()
+                        End If
                     Catch
                         MessageBox.Show("デフォルトの帳票設定ファイルの作成に失敗しました。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
@@ -314,6 +318,8 @@ Public Class FormResistConstractionInfo
                 MessageBox.Show("工事情報フォルダの作成に失敗しました。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End Try
+            ' As in ADD, the row is added only once the folder and its settings are there.
+            m_ConstractionInfoTable.Rows.Add(new_row)
             m_Mode = CONSTRACTIONINFO_RESIST_MODE.EDIT2
             m_SelectConstractionName = Me.ConstNameTextBox.Text
             m_OriginalConstName = Me.ConstNameTextBox.Text
@@ -342,14 +348,9 @@ Public Class FormResistConstractionInfo
             ' not updated. The master is still written below.
             Dim select_rows() As DataRow = m_ConstractionInfoTable.Select("工事名称='" & m_SelectConstractionName.Replace("'", "''") & "'")
             If select_rows.Count = 1 Then
-                select_rows(0)("工事名称") = Me.ConstNameTextBox.Text
-                select_rows(0)("工事会社") = Me.ConstCompanyTextBox.Text
-                select_rows(0)("工事会社責任者") = Me.ConstChiefTextBox.Text
-                select_rows(0)("試験会社") = Me.TestCompanyTextBox.Text
-                select_rows(0)("試験会社責任者") = Me.TestChiefTextBox.Text
-
                 ' A rename moves the project's folder, with its report settings and saved report
-                ' files, under the new name, as a later rename (EDIT2) does.
+                ' files, under the new name, as a later rename (EDIT2) does. The row changes only
+                ' after the move, so a failed move leaves it under the saved name.
                 If m_SelectConstractionName <> Me.ConstNameTextBox.Text Then
                     Dim source_folder_name As String = ModuleSystemSetting.ReportDataDir & m_SelectConstractionName
                     Dim new_folder_name As String = ModuleSystemSetting.ReportDataDir & Me.ConstNameTextBox.Text
@@ -360,6 +361,12 @@ Public Class FormResistConstractionInfo
                         Exit Sub
                     End Try
                 End If
+
+                select_rows(0)("工事名称") = Me.ConstNameTextBox.Text
+                select_rows(0)("工事会社") = Me.ConstCompanyTextBox.Text
+                select_rows(0)("工事会社責任者") = Me.ConstChiefTextBox.Text
+                select_rows(0)("試験会社") = Me.TestCompanyTextBox.Text
+                select_rows(0)("試験会社責任者") = Me.TestChiefTextBox.Text
 
                 m_Mode = CONSTRACTIONINFO_RESIST_MODE.EDIT2
                 m_SelectConstractionName = Me.ConstNameTextBox.Text
@@ -389,15 +396,9 @@ Public Class FormResistConstractionInfo
             End If
             Dim select_rows() As DataRow = m_ConstractionInfoTable.Select("工事名称='" & m_SelectConstractionName.Replace("'", "''") & "'")
             If select_rows.Count = 1 Then
-                select_rows(0)("工事名称") = Me.ConstNameTextBox.Text
-                select_rows(0)("工事会社") = Me.ConstCompanyTextBox.Text
-                select_rows(0)("工事会社責任者") = Me.ConstChiefTextBox.Text
-                select_rows(0)("試験会社") = Me.TestCompanyTextBox.Text
-                select_rows(0)("試験会社責任者") = Me.TestChiefTextBox.Text
-
                 ' In EDIT2 the folder is moved under the new name. If the move fails, a new folder
-                ' with default settings is created only when none exists yet, and the row keeps
-                ' the new name either way.
+                ' with default settings is created only when none exists yet, and the row takes
+                ' the new name either way, unless that fallback fails too.
                 Try
                     If m_SelectConstractionName <> Me.ConstNameTextBox.Text Then
                         Dim source_folder_name As String = ModuleSystemSetting.ReportDataDir & m_SelectConstractionName
@@ -413,7 +414,9 @@ Public Class FormResistConstractionInfo
                             My.Computer.FileSystem.CreateDirectory(new_folder_name)
                             Try
                                 Dim ds As DataSet = ModuleMasterDataManage.GetDefaultReportSetting()
-                                ModuleMasterDataManage.UpdateReportSetting(Me.ConstNameTextBox.Text, ds)
+                                If ModuleMasterDataManage.UpdateReportSetting(Me.ConstNameTextBox.Text, ds) = False Then
+                                    Throw New System.IO.IOException()
+                                End If
                             Catch
                                 MessageBox.Show("デフォルトの帳票設定ファイルの作成に失敗しました。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                 Exit Sub
@@ -424,6 +427,11 @@ Public Class FormResistConstractionInfo
                         End Try
                     End If
                 End Try
+                select_rows(0)("工事名称") = Me.ConstNameTextBox.Text
+                select_rows(0)("工事会社") = Me.ConstCompanyTextBox.Text
+                select_rows(0)("工事会社責任者") = Me.ConstChiefTextBox.Text
+                select_rows(0)("試験会社") = Me.TestCompanyTextBox.Text
+                select_rows(0)("試験会社責任者") = Me.TestChiefTextBox.Text
                 m_SelectConstractionName = Me.ConstNameTextBox.Text
                 m_OriginalConstName = Me.ConstNameTextBox.Text
                 m_OriginalConstCompany = Me.ConstCompanyTextBox.Text

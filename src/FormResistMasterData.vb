@@ -452,6 +452,7 @@ Public Class FormResistMasterData
 
         ' 変更された工事情報を再セットする
         m_ConstractionInfoTable = dlg.ConstractionInfoTable
+        dlg.Dispose()
 
         ' 工事情報データテーブル設定
         ConstractionInfoDataGridView.AutoGenerateColumns = False

@@ -11,6 +11,7 @@ Public Class FormSelectConstraction
 
         'フォームの表示
         form.ShowDialog()
+        form.Dispose()
         ' ShowDialog blocks until the master entry form closes, so the reload below picks up
         ' projects registered there.
         Me.Visible = True
@@ -59,6 +60,7 @@ Public Class FormSelectConstraction
 
         'フォームの表示
         form.ShowDialog()
+        form.Dispose()
         Me.Visible = True
     End Sub
 

@@ -55,6 +55,31 @@ Public Class CollectorTests
     End Sub
 
     <Fact>
+    Public Sub MaintenanceReportsADeleteOrAReadThatFails()
+        Dim drive As String = ""
+        ReadCollector(drive, WaterPressure, FullWater)
+        Using form As New FormMainteData, answers As New MessageAnswerer
+            CallPrivate(form, "FormMainteData_Load", form, EventArgs.Empty)
+            SetPrivate(form, "m_DeviceDrive", drive)
+            Dim table As DataTable = GetPrivate(form, "m_TestDataTable")
+            Assert.True(ModuleTestDataManager.Read(drive, "", table))
+            table.Rows(0)("選択") = True
+
+            ' The collector's record folder is gone while deleting.
+            Directory.Delete(drive & "TKR10S", True)
+            CallPrivate(form, "DeleteButton_Click", form, EventArgs.Empty)
+            Assert.Equal("試験データの削除に失敗しました。" & vbCrLf & "収集器が正しく接続されているか確認して下さい。", answers.Messages.Last())
+            Assert.Equal(2, table.Rows.Count)
+
+            ' The collector is gone when it is read again after the delete.
+            Directory.CreateDirectory(drive & "TKR10S")
+            File.Delete(drive & "00000000.tkr")
+            CallPrivate(form, "DeleteButton_Click", form, EventArgs.Empty)
+            Assert.Equal("収集器が見つかりませんでした。" & vbCrLf & "収集器が正しく接続されているか確認して下さい。", answers.Messages.Last())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ReadFailsWithoutTheCollectorsSerialFile()
         Dim drive As String = NewFolder()
         Dim serial As String = ""

@@ -56,6 +56,33 @@ Public Class ProjectTests
     End Sub
 
     <Fact>
+    Public Sub AFailedFolderStepLeavesTheProjectListAsItWas()
+        StartProgram()
+        ' The report folder lies under a file, so no project folder can be made there.
+        Dim blocked As String = NewFolder() & "ファイル"
+        File.WriteAllText(blocked, "")
+        ModuleSystemSetting.ReportDataDir = blocked & "/"
+        Using form As New FormResistConstractionInfo(ModuleMasterDataManage.GetConstractionInfoMaster(), FormResistConstractionInfo.CONSTRACTIONINFO_RESIST_MODE.ADD, ""), answers As New MessageAnswerer
+            form.ConstNameTextBox.Text = "失敗工事"
+            CallPrivate(form, "SaveButton_Click", form, EventArgs.Empty)
+            Assert.Equal({"工事情報フォルダの作成に失敗しました。"}, answers.Messages)
+            Assert.Empty(form.ConstractionInfoTable.Select("工事名称='失敗工事'"))
+        End Using
+
+        ' A rename whose folder cannot be moved keeps the saved name.
+        ModuleSystemSetting.ReportDataDir = NewFolder()
+        Dim projects As DataTable = RegisterProject("移動前")
+        Directory.Delete(ModuleSystemSetting.ReportDataDir & "移動前", True)
+        Using form As New FormResistConstractionInfo(projects, FormResistConstractionInfo.CONSTRACTIONINFO_RESIST_MODE.EDIT, "移動前"), answers As New MessageAnswerer
+            form.ConstNameTextBox.Text = "移動後"
+            CallPrivate(form, "SaveButton_Click", form, EventArgs.Empty)
+            Assert.Equal({"工事情報フォルダの変更に失敗しました。"}, answers.Messages)
+            Assert.Single(form.ConstractionInfoTable.Select("工事名称='移動前'"))
+            Assert.Empty(form.ConstractionInfoTable.Select("工事名称='移動後'"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ANewPipeUseAndMaterialExtendEveryProjectsSettings()
         StartProgram()
         ModuleSystemSetting.ReportDataDir = NewFolder()
