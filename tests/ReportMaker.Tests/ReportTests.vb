@@ -230,6 +230,35 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub TheCsvKeepsANoteWithACommaAndALineBreakInItsField()
+        Dim report As DataSet = ReportRows(WaterPressure, FullWater)
+        Dim note As String = "継手, 2箇所" & vbCrLf & "再試験"
+        report.Tables("帳票データテーブル").Rows(0)("備考") = note
+        For Each form As Form In {New FormConfirmReportData_Room(report.Copy()), New FormConfirmReportData_PipeUse(report.Copy())}
+            Dim path As String = NewFolder() & "出力.csv"
+            Using form
+                Using answers As New MessageAnswerer With {.FileName = path}
+                    form.Show()
+                    Application.DoEvents()
+                    CallPrivate(form, "OutputCsvButton_Click", form, EventArgs.Empty)
+                    Assert.Equal({"保存しました。"}, answers.Messages)
+                End Using
+            End Using
+            Using parser As New FileIO.TextFieldParser(path, System.Text.Encoding.GetEncoding("shift_jis"))
+                parser.SetDelimiters(",")
+                Dim header() As String = parser.ReadFields()
+                Dim records As New List(Of String())
+                While Not parser.EndOfData
+                    records.Add(parser.ReadFields())
+                End While
+                Assert.Equal(2, records.Count)
+                Assert.Equal(note, records(0)(Array.IndexOf(header, "備考")))
+                Assert.Equal("報告工事", records(0)(0))
+            End Using
+        Next
+    End Sub
+
+    <Fact>
     Public Sub NextWithNothingTickedIsRefused()
         StartProgram()
         Dim project As String = NewProject()
