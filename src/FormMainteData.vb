@@ -199,6 +199,13 @@ Public Class FormMainteData
 
                 m_ReadingFlag = False
 
+                ' As after 接続, the progress message is closed first, so the error box below is not
+                ' hidden behind it.
+                While BackgroundWorker1.IsBusy = True
+                    System.Threading.Thread.Sleep(100)
+                    System.Windows.Forms.Application.DoEvents()
+                End While
+
                 If RetBool = False Then
                     MessageBox.Show("収集器が見つかりませんでした。" & vbCrLf &
                                     "収集器が正しく接続されているか確認して下さい。",
