@@ -1298,7 +1298,7 @@ Public Class FormConfirmReportData_PipeUse
                         Dim pipeMaterialRows() As DataRow = m_ReportSettingDataSet.Tables("配管用途テーブル").Select("配管用途='" & pipeUse & "' AND 配管材料選択=True")
 
                         If pipeMaterialRows.Count = 0 Then
-                            Dim pipeMaterialMasterTable As DataTable = GetPipeMateialMaster()
+                            Dim pipeMaterialMasterTable As DataTable = GetPipeMaterialMaster()
                             Dim pipeMaterialTable As New DataTable("配管材料テーブル")
                             pipeMaterialTable.Columns.Add(New DataColumn("配管材料", Type.GetType("System.String")))
                             Dim pipeMaterialRow_new As DataRow

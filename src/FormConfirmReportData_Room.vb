@@ -1633,7 +1633,7 @@ Public Class FormConfirmReportData_Room
                         If rows.Count = 0 Then
 
                             Dim pipe_material_master As DataTable
-                            pipe_material_master = ModuleMasterDataManage.GetPipeMateialMaster
+                            pipe_material_master = ModuleMasterDataManage.GetPipeMaterialMaster
 
                             ' 対応する配管用途が無い場合 すべての配管材料を設定する
                             Dim pipe_material_all As New DataTable("配管材料テーブル")

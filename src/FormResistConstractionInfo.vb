@@ -166,7 +166,7 @@ Public Class FormResistConstractionInfo
         Dim table_haikan_zairyo As New DataTable
 
         Try
-            table_haikan_zairyo = ModuleMasterDataManage.GetPipeMateialMaster()
+            table_haikan_zairyo = ModuleMasterDataManage.GetPipeMaterialMaster()
         Catch
 
         End Try

@@ -77,7 +77,7 @@ Public Class FormResistMasterData
         m_BuildingTypeTable = ModuleMasterDataManage.GetBuildingTypeMaster
         m_RoomTypeTable = ModuleMasterDataManage.GetRoomTypeMaster
         m_PipeUseTable = ModuleMasterDataManage.GetPipeUseMaster
-        m_PipeMaterialTable = ModuleMasterDataManage.GetPipeMateialMaster
+        m_PipeMaterialTable = ModuleMasterDataManage.GetPipeMaterialMaster
         m_ConnectTypeTable = ModuleMasterDataManage.GetConnectTypeMaster
         m_ConstractionInfoTable = ModuleMasterDataManage.GetConstractionInfoMaster
 
@@ -993,7 +993,7 @@ Public Class FormResistMasterData
                 db_table = ModuleMasterDataManage.GetPipeUseMaster
                 edited_table = m_PipeUseTable.Copy
             Case "配管材料"
-                db_table = ModuleMasterDataManage.GetPipeMateialMaster
+                db_table = ModuleMasterDataManage.GetPipeMaterialMaster
                 edited_table = m_PipeMaterialTable.Copy
             Case "接合種別"
                 db_table = ModuleMasterDataManage.GetConnectTypeMaster
@@ -1027,7 +1027,7 @@ Public Class FormResistMasterData
                         m_PipeUseTable.Merge(ModuleMasterDataManage.GetPipeUseMaster)
                     Case "配管材料"
                         m_PipeMaterialTable.Clear()
-                        m_PipeMaterialTable.Merge(ModuleMasterDataManage.GetPipeMateialMaster)
+                        m_PipeMaterialTable.Merge(ModuleMasterDataManage.GetPipeMaterialMaster)
                     Case "接合種別"
                         m_ConnectTypeTable.Clear()
                         m_ConnectTypeTable.Merge(ModuleMasterDataManage.GetConnectTypeMaster)
@@ -1106,7 +1106,7 @@ Public Class FormResistMasterData
                 db_table = ModuleMasterDataManage.GetPipeUseMaster
                 edited_table = m_PipeUseTable.Copy
             Case "配管材料"
-                db_table = ModuleMasterDataManage.GetPipeMateialMaster
+                db_table = ModuleMasterDataManage.GetPipeMaterialMaster
                 edited_table = m_PipeMaterialTable.Copy
             Case "接合種別"
                 db_table = ModuleMasterDataManage.GetConnectTypeMaster

@@ -37,8 +37,7 @@ Public Class FormResistReportSetting
         End If
 
         'タイトルテーブル取得
-        Dim ReportTitleTable As New DataTable
-        ReportTitleTable = m_ReportSettingDataSet.Tables.Item("タイトルテーブル")
+        Dim ReportTitleTable As DataTable = m_ReportSettingDataSet.Tables.Item("タイトルテーブル")
         If IsNothing(ReportTitleTable) Then
             ReportTitleTable = New DataTable("タイトルテーブル")
             ReportTitleTable.Columns.Add(New DataColumn("選択", System.Type.GetType("System.Boolean")))
@@ -53,8 +52,7 @@ Public Class FormResistReportSetting
         TitleDataGridView.DataSource = ReportTitleTable
 
         '備考テーブル取得
-        Dim ReportNoteTable As New DataTable
-        ReportNoteTable = m_ReportSettingDataSet.Tables.Item("備考テーブル")
+        Dim ReportNoteTable As DataTable = m_ReportSettingDataSet.Tables.Item("備考テーブル")
         If IsNothing(ReportNoteTable) Then
             ReportNoteTable = New DataTable("備考テーブル")
             ReportNoteTable.Columns.Add(New DataColumn("備考", System.Type.GetType("System.String")))
@@ -76,8 +74,7 @@ Public Class FormResistReportSetting
         End If
 
         '配管用途テーブル取得
-        Dim ReportPipeUseTable As New DataTable
-        ReportPipeUseTable = m_ReportSettingDataSet.Tables.Item("配管用途テーブル")
+        Dim ReportPipeUseTable As DataTable = m_ReportSettingDataSet.Tables.Item("配管用途テーブル")
         If IsNothing(ReportPipeUseTable) Then
             ReportPipeUseTable = New DataTable("配管用途テーブル")
             ReportPipeUseTable.Columns.Add(New DataColumn("配管用途", System.Type.GetType("System.String")))
@@ -104,7 +101,7 @@ Public Class FormResistReportSetting
         '配管材料マスタ 読み込み
         Dim PipeMaterialMasterTable As New DataTable
         Try
-            PipeMaterialMasterTable = GetPipeMateialMaster()
+            PipeMaterialMasterTable = GetPipeMaterialMaster()
             PipeMaterialDataGridView.AutoGenerateColumns = False
             PipeMaterialDataGridView.Columns("pm_name_column").DataPropertyName = "名称"
             PipeMaterialDataGridView.DataSource = PipeMaterialMasterTable
@@ -386,7 +383,7 @@ Public Class FormResistReportSetting
         ' The masters are read again here, so the check uses the master contents at save time, not
         ' those loaded when the form opened.
         PipeUseMasterTable = GetPipeUseMaster()
-        PipeMaterialMasterTable = GetPipeMateialMaster()
+        PipeMaterialMasterTable = GetPipeMaterialMaster()
         ConnectTypeMasterTable = GetConnectTypeMaster()
 
         'テーブルをスキャンし、マスタに存在しない行を配列に入れる

@@ -745,7 +745,7 @@ Module ModuleMasterDataManage
     ''' <summary>
     ''' 配管材料テーブルの取得
     ''' </summary>
-    Public Function GetPipeMateialMaster() As System.Data.DataTable
+    Public Function GetPipeMaterialMaster() As System.Data.DataTable
 
         Return m_PipeMaterialTable.Copy
 
@@ -754,7 +754,7 @@ Module ModuleMasterDataManage
     ''' <summary>
     ''' 固定配管材料テーブルの取得
     ''' </summary>
-    Public Function GetFixedPipeMateialMaster() As System.Data.DataTable
+    Public Function GetFixedPipeMaterialMaster() As System.Data.DataTable
 
         Return m_FixedPipeMaterialTable.Copy
 
@@ -815,7 +815,7 @@ Module ModuleMasterDataManage
     Public Function IsFixedPipeMaterial(ByVal pipe_material As String) As Boolean
 
         '一覧取得
-        Dim table As DataTable = GetFixedPipeMateialMaster()
+        Dim table As DataTable = GetFixedPipeMaterialMaster()
         '存在チェック
         Dim b As Boolean = False
         For Each row As DataRow In table.Rows
@@ -858,13 +858,13 @@ Module ModuleMasterDataManage
         Dim b As Boolean = True
 
         'マスター取得
-        Dim t_pipe_material As DataTable = GetPipeMateialMaster()
-        Dim t_fixed_pipe_material As DataTable = GetFixedPipeMateialMaster()
+        Dim t_pipe_material As DataTable = GetPipeMaterialMaster()
+        Dim t_fixed_pipe_material As DataTable = GetFixedPipeMaterialMaster()
         Dim t_connect_type As DataTable = GetFixedConnectTypeMaster()
 
-        '工事毎にレポート設定前購入
-        Dim bbb() As String = If(System.IO.Directory.Exists(ModuleSystemSetting.ReportDataDir), System.IO.Directory.GetDirectories(ModuleSystemSetting.ReportDataDir), New String() {})
-        For Each path As String In bbb
+        '工事毎にレポート設定を更新
+        Dim const_dirs() As String = If(System.IO.Directory.Exists(ModuleSystemSetting.ReportDataDir), System.IO.Directory.GetDirectories(ModuleSystemSetting.ReportDataDir), New String() {})
+        For Each path As String In const_dirs
 
             Dim const_name As String = System.IO.Path.GetFileName(path)
             Dim ds As DataSet = GetReportSetting(const_name)
@@ -919,9 +919,9 @@ Module ModuleMasterDataManage
         Dim t_pipe_use As DataTable = GetPipeUseMaster()
         Dim t_connect_type As DataTable = GetFixedConnectTypeMaster()
 
-        '工事毎にレポート設定前購入
-        Dim bbb() As String = If(System.IO.Directory.Exists(ModuleSystemSetting.ReportDataDir), System.IO.Directory.GetDirectories(ModuleSystemSetting.ReportDataDir), New String() {})
-        For Each path As String In bbb
+        '工事毎にレポート設定を更新
+        Dim const_dirs() As String = If(System.IO.Directory.Exists(ModuleSystemSetting.ReportDataDir), System.IO.Directory.GetDirectories(ModuleSystemSetting.ReportDataDir), New String() {})
+        For Each path As String In const_dirs
 
             Dim const_name As String = System.IO.Path.GetFileName(path)
             Dim ds As DataSet = GetReportSetting(const_name)
@@ -1002,7 +1002,7 @@ Module ModuleMasterDataManage
         t_connect.Columns.Add(New DataColumn("接合種別", System.Type.GetType("System.String")))
 
         Dim t_pipe_use As DataTable = GetPipeUseMaster()
-        Dim t_pipe_material As DataTable = GetPipeMateialMaster()
+        Dim t_pipe_material As DataTable = GetPipeMaterialMaster()
         Dim t_fixed_connect_type As DataTable = GetConnectTypeMaster()
 
         For Each row1 As DataRow In t_pipe_use.Rows

@@ -15,8 +15,7 @@ Friend Module ModuleReportDataManager
         Dim data_table As DataTable
         Dim data_set As New DataSet()
 
-        Dim report_inf_data_table As New DataTable()
-        report_inf_data_table = New DataTable("帳票データテーブル")
+        Dim report_inf_data_table As New DataTable("帳票データテーブル")
         report_inf_data_table.Columns.Add(New DataColumn("index", Type.GetType("System.String")))
         report_inf_data_table.Columns.Add(New DataColumn("sub_index", Type.GetType("System.Int32")))
         report_inf_data_table.Columns.Add(New DataColumn("試験データファイルパス", Type.GetType("System.String")))
@@ -56,7 +55,6 @@ Friend Module ModuleReportDataManager
         report_inf_data_table.Columns.Add(New DataColumn("グラフ", Type.GetType("System.Byte[]")))
         data_set.Tables.Add(report_inf_data_table)
 
-        data_table = New DataTable()
         data_table = New DataTable("工事情報テーブル")
         data_table.Columns.Add(New DataColumn("工事名称", Type.GetType("System.String")))
         data_table.Columns.Add(New DataColumn("工事会社", Type.GetType("System.String")))
@@ -65,10 +63,9 @@ Friend Module ModuleReportDataManager
         data_table.Columns.Add(New DataColumn("試験会社責任者", Type.GetType("System.String")))
         data_set.Tables.Add(data_table)
 
-        Dim report_confing_table As New DataTable()
-        report_confing_table = New DataTable("帳票タイトルテーブル")
-        report_confing_table.Columns.Add(New DataColumn("帳票タイトル", Type.GetType("System.String")))
-        data_set.Tables.Add(report_confing_table)
+        Dim report_title_table As New DataTable("帳票タイトルテーブル")
+        report_title_table.Columns.Add(New DataColumn("帳票タイトル", Type.GetType("System.String")))
+        data_set.Tables.Add(report_title_table)
 
         Return data_set.Copy
     End Function

@@ -53,9 +53,8 @@ Friend Module ModuleSystemSetting
     ''' </summary>
     ''' <remarks></remarks>
     Private Function GetEmptyDataTable() As DataTable
-        Dim data_table As New DataTable()
+        Dim data_table As New DataTable("システム設定テーブル")
 
-        data_table = New DataTable("システム設定テーブル")
         data_table.Columns.Add(New DataColumn("試験データフォルダ", Type.GetType("System.String")))
         data_table.Columns.Add(New DataColumn("帳票データフォルダ", Type.GetType("System.String")))
         data_table.Columns.Add(New DataColumn("写真データフォルダ", Type.GetType("System.String")))

@@ -11,8 +11,7 @@ Module ModuleTestDataManager
     ''' 空のデータテーブルを取得
     ''' </summary>
     Public Function GetEmptyDataTable() As DataTable
-        Dim datatable As New DataTable
-        datatable = New DataTable("試験データテーブル")
+        Dim datatable As New DataTable("試験データテーブル")
 
         datatable.Columns.Add(New DataColumn("index", Type.GetType("System.String")))
         datatable.Columns.Add(New DataColumn("sub_index", Type.GetType("System.Int32")))
@@ -206,7 +205,6 @@ Module ModuleTestDataManager
                 newrow.Item("測定時間設定") = set_jikan_hours * 60 + set_jikan_minutes
 
                 '判定指数設定（水位判定）
-                Dim hantei_shisu_hari As Integer = set_jikan_hours * 60 + set_jikan_minutes
                 newrow.Item("判定指数") = BcdToByte(data(31))
                 '経過時間 日
                 newrow.Item("経過時間_日") = BcdToByte(data(32))
@@ -217,7 +215,6 @@ Module ModuleTestDataManager
                 '経過時間 秒
                 newrow.Item("経過時間_秒") = BcdToByte(data(35))
                 '機器判定
-                Dim kiki_hantei_kekka As String = ""
                 Select Case data(36)
                     Case &HAA
                         newrow.Item("機器判定") = "OK"
@@ -234,8 +231,8 @@ Module ModuleTestDataManager
                 Dim tmp_mm As Byte = data(12)
                 Dim tmp_ss As Byte = data(13)
 
-                Dim start_D As New DateTime(tmp_y + 2000, tmp_m, tmp_d, tmp_hh, tmp_mm, tmp_ss)
-                newrow.Item("試験開始日") = start_D
+                Dim start_date As New DateTime(tmp_y + 2000, tmp_m, tmp_d, tmp_hh, tmp_mm, tmp_ss)
+                newrow.Item("試験開始日") = start_date
                 '時計機能
                 Dim JIKEI_KINOU As Boolean = False
                 If (data(43) = &H55) Then
@@ -336,10 +333,10 @@ Module ModuleTestDataManager
                 Next
 
                 Dim cut_len As Integer = (save_size - save_start + 1)
-                Dim aSignal(cut_len - 1) As Byte
+                Dim measured_data(cut_len - 1) As Byte
 
-                System.Buffer.BlockCopy(data, save_start, aSignal, 0, cut_len)
-                newrow.Item("データ") = aSignal
+                System.Buffer.BlockCopy(data, save_start, measured_data, 0, cut_len)
+                newrow.Item("データ") = measured_data
                 newrow.Item("帳票") = ""
 
                 Dim pressure() As Byte = newrow.Item("データ")
@@ -379,30 +376,30 @@ Module ModuleTestDataManager
         If (roots.Count = 0) Then
             Return (False)
         End If
-        Dim url As String = ""
+        Dim serial_file_path As String = ""
         If (drive = "") Then
             For Each root As String In roots
-                url = root + "00000000.tkr"
-                If (System.IO.File.Exists(url) = True) Then
+                serial_file_path = root + "00000000.tkr"
+                If (System.IO.File.Exists(serial_file_path) = True) Then
                     drive = root
                     Exit For
                 End If
             Next
         Else
-            url = drive + "00000000.tkr"
+            serial_file_path = drive + "00000000.tkr"
         End If
         If (drive = "") Then
             Return (False)
         End If
         Try
             Dim fs As System.IO.FileStream = _
-                New System.IO.FileStream(url, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                New System.IO.FileStream(serial_file_path, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Try
 
                 fs.Seek(1, IO.SeekOrigin.Begin)
-                Dim han As Byte = fs.ReadByte
-                Dim en As Byte = fs.ReadByte
-                serial = "CA" + han.ToString("00") + en.ToString("00")
+                Dim serial_no_upper As Byte = fs.ReadByte
+                Dim serial_no_lower As Byte = fs.ReadByte
+                serial = "CA" + serial_no_upper.ToString("00") + serial_no_lower.ToString("00")
             Catch
                 Return (False)
             Finally
@@ -417,7 +414,7 @@ Module ModuleTestDataManager
             Try
                 files = System.IO.Directory.GetFiles(directory, "*.tkr")
                 For Each file As String In files
-                    If (file = url) Then
+                    If (file = serial_file_path) Then
                         Continue For
                     End If
                     m_DataCount += 1

@@ -24,7 +24,7 @@ Public Class ProjectTests
         Dim settings As DataSet = ModuleMasterDataManage.GetReportSetting("新工事")
         Assert.Equal(6, settings.Tables("タイトルテーブル").Rows.Count)
         Assert.Equal("", settings.Tables("備考テーブル").Rows(0)("備考"))
-        Dim combinations As Integer = ModuleMasterDataManage.GetPipeUseMaster().Rows.Count * ModuleMasterDataManage.GetPipeMateialMaster().Rows.Count * ModuleMasterDataManage.GetConnectTypeMaster().Rows.Count
+        Dim combinations As Integer = ModuleMasterDataManage.GetPipeUseMaster().Rows.Count * ModuleMasterDataManage.GetPipeMaterialMaster().Rows.Count * ModuleMasterDataManage.GetConnectTypeMaster().Rows.Count
         Assert.Equal(combinations, settings.Tables("配管用途テーブル").Select("配管材料選択=True").Length)
         Assert.Equal("建設", ModuleMasterDataManage.FindConstractionInfo("新工事").Rows(0)("工事会社"))
     End Sub
@@ -95,7 +95,7 @@ Public Class ProjectTests
         Assert.True(ModuleMasterDataManage.AddNewPipeMaterial("新材料"))
 
         Dim pipes As DataTable = ModuleMasterDataManage.GetReportSetting("Koji.2").Tables("配管用途テーブル")
-        Dim materials As Integer = ModuleMasterDataManage.GetPipeMateialMaster().Rows.Count + ModuleMasterDataManage.GetFixedPipeMateialMaster().Rows.Count
+        Dim materials As Integer = ModuleMasterDataManage.GetPipeMaterialMaster().Rows.Count + ModuleMasterDataManage.GetFixedPipeMaterialMaster().Rows.Count
         Dim types As Integer = ModuleMasterDataManage.GetFixedConnectTypeMaster().Rows.Count
         Assert.Equal(materials * types, pipes.Select("配管用途='新用途'").Length)
         Assert.Equal(ModuleMasterDataManage.GetPipeUseMaster().Rows.Count * types, pipes.Select("配管材料='新材料'").Length)
@@ -134,9 +134,9 @@ Public Class ProjectTests
         Dim pipes As DataTable = ModuleMasterDataManage.GetReportSetting("設定").Tables("配管用途テーブル")
         Dim use As String = ModuleMasterDataManage.GetPipeUseMaster().Rows(1)("名称")
         Dim firstType As String = ModuleMasterDataManage.GetConnectTypeMaster().Rows(0)("名称")
-        Dim material2 As String = ModuleMasterDataManage.GetPipeMateialMaster().Rows(2)("名称")
+        Dim material2 As String = ModuleMasterDataManage.GetPipeMaterialMaster().Rows(2)("名称")
         Assert.Empty(pipes.Select("配管用途='" & use & "' AND 配管材料='" & material2 & "' AND 接合種別='" & firstType & "'"))
-        Assert.Single(pipes.Select("配管用途='" & use & "' AND 配管材料='" & ModuleMasterDataManage.GetPipeMateialMaster().Rows(0)("名称") & "' AND 接合種別='" & firstType & "'"))
+        Assert.Single(pipes.Select("配管用途='" & use & "' AND 配管材料='" & ModuleMasterDataManage.GetPipeMaterialMaster().Rows(0)("名称") & "' AND 接合種別='" & firstType & "'"))
     End Sub
 
 End Class
