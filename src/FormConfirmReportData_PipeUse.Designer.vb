@@ -83,7 +83,7 @@ Partial Class FormConfirmReportData_PipeUse
         Me.PictureClearButton = New System.Windows.Forms.Button
         Me.PictureReferButton = New System.Windows.Forms.Button
         Me.AddDataButton = New System.Windows.Forms.Button
-        Me.WatarLevelLabel = New System.Windows.Forms.Label
+        Me.WaterLevelLabel = New System.Windows.Forms.Label
         Me.TitleComboBox = New System.Windows.Forms.ComboBox
         Me.Label9 = New System.Windows.Forms.Label
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
@@ -644,15 +644,15 @@ Partial Class FormConfirmReportData_PipeUse
         Me.AddDataButton.Text = "試験データ追加"
         Me.AddDataButton.UseVisualStyleBackColor = True
         '
-        'WatarLevelLabel
+        'WaterLevelLabel
         '
-        Me.WatarLevelLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.WatarLevelLabel.AutoSize = True
-        Me.WatarLevelLabel.BackColor = System.Drawing.Color.White
-        Me.WatarLevelLabel.Location = New System.Drawing.Point(299, 492)
-        Me.WatarLevelLabel.Name = "WatarLevelLabel"
-        Me.WatarLevelLabel.Size = New System.Drawing.Size(0, 12)
-        Me.WatarLevelLabel.TabIndex = 54
+        Me.WaterLevelLabel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.WaterLevelLabel.AutoSize = True
+        Me.WaterLevelLabel.BackColor = System.Drawing.Color.White
+        Me.WaterLevelLabel.Location = New System.Drawing.Point(299, 492)
+        Me.WaterLevelLabel.Name = "WaterLevelLabel"
+        Me.WaterLevelLabel.Size = New System.Drawing.Size(0, 12)
+        Me.WaterLevelLabel.TabIndex = 54
         '
         'TitleComboBox
         '
@@ -681,7 +681,7 @@ Partial Class FormConfirmReportData_PipeUse
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1008, 639)
         Me.Controls.Add(Me.TitleComboBox)
-        Me.Controls.Add(Me.WatarLevelLabel)
+        Me.Controls.Add(Me.WaterLevelLabel)
         Me.Controls.Add(Me.AddDataButton)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.BuildingTypeComboBox)
@@ -777,7 +777,7 @@ Partial Class FormConfirmReportData_PipeUse
     Friend WithEvents PictureClearButton As System.Windows.Forms.Button
     Friend WithEvents PictureReferButton As System.Windows.Forms.Button
     Friend WithEvents AddDataButton As System.Windows.Forms.Button
-    Friend WithEvents WatarLevelLabel As System.Windows.Forms.Label
+    Friend WithEvents WaterLevelLabel As System.Windows.Forms.Label
     Friend WithEvents TitleComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents Timer1 As System.Windows.Forms.Timer

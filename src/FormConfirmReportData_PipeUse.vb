@@ -378,9 +378,8 @@ Public Class FormConfirmReportData_PipeUse
                             ' 9.5 → 10 (5 spaces), and length 7 gives 10.5 → 10 (3 spaces). Length
                             ' counts characters, not display width. Names of 13 or more characters
                             ' are left unchanged.
-                            Dim roomNameStringLen13 As Integer = (13 - roomNameStringLen + 1) / 2 + roomNameStringLen
-                            Dim roomNameStringLenTemp As String = roomName.PadLeft(roomNameStringLen13, "　"c)
-                            roomName = roomNameStringLenTemp
+                            Dim paddedLength As Integer = (13 - roomNameStringLen + 1) / 2 + roomNameStringLen
+                            roomName = roomName.PadLeft(paddedLength, "　"c)
                         End If
 
                         newRow("データ1_帳票書式別データ3") = roomName
@@ -461,9 +460,8 @@ Public Class FormConfirmReportData_PipeUse
                         Dim roomNameStringLen = roomName.Length ''半角全角文字数を数える
                         If roomNameStringLen < 13 Then
 
-                            Dim roomNameStringLen13 As Integer = (13 - roomNameStringLen + 1) / 2 + roomNameStringLen
-                            Dim roomNameStringLenTemp As String = roomName.PadLeft(roomNameStringLen13, "　"c)
-                            roomName = roomNameStringLenTemp
+                            Dim paddedLength As Integer = (13 - roomNameStringLen + 1) / 2 + roomNameStringLen
+                            roomName = roomName.PadLeft(paddedLength, "　"c)
                         End If
 
                         newRow("データ2_帳票書式別データ3") = roomName
@@ -532,9 +530,8 @@ Public Class FormConfirmReportData_PipeUse
                         Dim roomNameStringLen = roomName.Length ''半角全角文字数を数える
                         If roomNameStringLen < 13 Then
 
-                            Dim roomNameStringLen13 As Integer = (13 - roomNameStringLen + 1) / 2 + roomNameStringLen
-                            Dim roomNameStringLenTemp As String = roomName.PadLeft(roomNameStringLen13, "　"c)
-                            roomName = roomNameStringLenTemp
+                            Dim paddedLength As Integer = (13 - roomNameStringLen + 1) / 2 + roomNameStringLen
+                            roomName = roomName.PadLeft(paddedLength, "　"c)
                         End If
 
                         newRow("データ3_帳票書式別データ3") = roomName
@@ -605,9 +602,8 @@ Public Class FormConfirmReportData_PipeUse
                         Dim roomNameStringLen = roomName.Length ''半角全角文字数を数える
                         If roomNameStringLen < 13 Then
 
-                            Dim roomNameStringLen13 As Integer = (13 - roomNameStringLen + 1) / 2 + roomNameStringLen
-                            Dim roomNameStringLenTemp As String = roomName.PadLeft(roomNameStringLen13, "　"c)
-                            roomName = roomNameStringLenTemp
+                            Dim paddedLength As Integer = (13 - roomNameStringLen + 1) / 2 + roomNameStringLen
+                            roomName = roomName.PadLeft(paddedLength, "　"c)
                         End If
 
                         newRow("データ4_帳票書式別データ3") = roomName
@@ -730,22 +726,22 @@ Public Class FormConfirmReportData_PipeUse
 
         ' DefaultView is shared: the grid, Up, Down and header sorting all set the filter or sort
         ' on this one view.
-        Dim reportDateView As DataView = m_ReportDataSet.Tables("帳票データテーブル").DefaultView
-        If IsNothing(reportDateView) = True Then
+        Dim reportDataView As DataView = m_ReportDataSet.Tables("帳票データテーブル").DefaultView
+        If IsNothing(reportDataView) = True Then
             Exit Sub
         End If
 
         If buildingtype = "全て表示" Then
             If usetype = "全て表示" Then
-                reportDateView.RowFilter = "選択=True"
+                reportDataView.RowFilter = "選択=True"
             Else
-                reportDateView.RowFilter = "選択=True AND 配管用途='" & usetype & "'"
+                reportDataView.RowFilter = "選択=True AND 配管用途='" & usetype & "'"
             End If
         Else
             If usetype = "全て表示" Then
-                reportDateView.RowFilter = "選択=True AND 棟・工区・建物用途='" & buildingtype & "'"
+                reportDataView.RowFilter = "選択=True AND 棟・工区・建物用途='" & buildingtype & "'"
             Else
-                reportDateView.RowFilter = "選択=True AND 配管用途='" & usetype & "' AND 棟・工区・建物用途='" & buildingtype & "'"
+                reportDataView.RowFilter = "選択=True AND 配管用途='" & usetype & "' AND 棟・工区・建物用途='" & buildingtype & "'"
             End If
         End If
         ' Designer columns are kept and bound by name. Handlers elsewhere use column positions: 4
@@ -765,7 +761,7 @@ Public Class FormConfirmReportData_PipeUse
         Me.DataGridView1.Columns("Column13").DataPropertyName = "最終合否"
         Me.DataGridView1.Columns("Column11").DataPropertyName = "備考有無"
         Me.DataGridView1.Columns("Column12").DataPropertyName = "写真有無"
-        Me.DataGridView1.DataSource = reportDateView
+        Me.DataGridView1.DataSource = reportDataView
         ' Runs after binding, because the per-row combo cells exist only once rows are bound.
         ComboBoxEdit()
     End Sub
@@ -827,14 +823,14 @@ Public Class FormConfirmReportData_PipeUse
                         If dataRow("試験種別") = "水圧" Then
 
 
-                            WatarLevelLabel.Text = ""
+                            WaterLevelLabel.Text = ""
 
                             StartPressLabel.Text = CDbl(dataRow("初圧")).ToString("F2") & "MPa"
                             EndPressLabel.Text = CDbl(dataRow("終圧")).ToString("F2") & "MPa"
 
                         Else
 
-                            WatarLevelLabel.Text = CDbl(dataRow("水位変化")).ToString("F1") & "mm"
+                            WaterLevelLabel.Text = CDbl(dataRow("水位変化")).ToString("F1") & "mm"
                             StartPressLabel.Text = ""
                             EndPressLabel.Text = ""
 
@@ -1670,54 +1666,54 @@ Public Class FormConfirmReportData_PipeUse
     ''' 表示順 again, so Up and Down keep working from this order.
     ''' </summary>
     Private Sub DataGridView1_ColumnHeaderMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.ColumnHeaderMouseClick
-        Dim columnHearderName As String = ""
+        Dim columnHeaderName As String = ""
         Dim ColumnName As String = ""
         Dim sortOrderValue As Windows.Forms.SortOrder = Windows.Forms.SortOrder.Ascending
         ' Indexes follow the designer column order, where index 10 is column13 (最終合否) and 11 and
         ' 12 are column11 and column12.
         Select Case e.ColumnIndex
             Case 0
-                columnHearderName = "Column1"
+                columnHeaderName = "Column1"
                 ColumnName = "試験種別"
             Case 1
-                columnHearderName = "Column2"
+                columnHeaderName = "Column2"
                 ColumnName = "試験開始時刻"
             Case 2
-                columnHearderName = "Column3"
+                columnHeaderName = "Column3"
                 ColumnName = "室・系統"
             Case 3
-                columnHearderName = "Column4"
+                columnHeaderName = "Column4"
                 ColumnName = "試験担当者"
             Case 4
-                columnHearderName = "Column5"
+                columnHeaderName = "Column5"
                 ColumnName = "配管材料"
             Case 5
-                columnHearderName = "Column6"
+                columnHeaderName = "Column6"
                 ColumnName = "接合種別"
             Case 6
-                columnHearderName = "Column7"
+                columnHeaderName = "Column7"
                 ColumnName = "配管延長m"
             Case 7
-                columnHearderName = "Column8"
+                columnHeaderName = "Column8"
                 ColumnName = "接合数"
             Case 8
-                columnHearderName = "Column9"
+                columnHeaderName = "Column9"
                 ColumnName = "漏水数"
             Case 9
-                columnHearderName = "Column10"
+                columnHeaderName = "Column10"
                 ColumnName = "機器判定"
             Case 10
-                columnHearderName = "Column13"
+                columnHeaderName = "Column13"
                 ColumnName = "最終合否"
             Case 11
-                columnHearderName = "Column11"
+                columnHeaderName = "Column11"
                 ColumnName = "備考有無"
             Case 12
-                columnHearderName = "Column12"
+                columnHeaderName = "Column12"
                 ColumnName = "写真有無"
         End Select
         Dim dataview As DataView = DataGridView1.DataSource
-        If DataGridView1.Columns(columnHearderName).HeaderCell.SortGlyphDirection = Windows.Forms.SortOrder.Descending Then
+        If DataGridView1.Columns(columnHeaderName).HeaderCell.SortGlyphDirection = Windows.Forms.SortOrder.Descending Then
             dataview.Sort = ColumnName & " ASC"
 
             Dim index As Integer = 0
@@ -1737,7 +1733,7 @@ Public Class FormConfirmReportData_PipeUse
 
             dataview.Sort = "表示順 ASC"
 
-            DataGridView1.Columns(columnHearderName).HeaderCell.SortGlyphDirection = Windows.Forms.SortOrder.Ascending
+            DataGridView1.Columns(columnHeaderName).HeaderCell.SortGlyphDirection = Windows.Forms.SortOrder.Ascending
         Else
             dataview.Sort = ColumnName & " DESC"
 
@@ -1756,7 +1752,7 @@ Public Class FormConfirmReportData_PipeUse
 
             dataview.Sort = "表示順 ASC"
 
-            DataGridView1.Columns(columnHearderName).HeaderCell.SortGlyphDirection = Windows.Forms.SortOrder.Descending
+            DataGridView1.Columns(columnHeaderName).HeaderCell.SortGlyphDirection = Windows.Forms.SortOrder.Descending
         End If
         UpdateDataGridview()
     End Sub
@@ -1948,7 +1944,7 @@ Public Class FormConfirmReportData_PipeUse
             TestStartTimeLabel.Text = ""
             TestTimeLabel.Text = ""
             ResultLabel.Text = ""
-            WatarLevelLabel.Text = ""
+            WaterLevelLabel.Text = ""
             StartPressLabel.Text = ""
             EndPressLabel.Text = ""
             TestDeviceSerialLabel.Text = ""

@@ -362,30 +362,30 @@ Public Class FormConfirmReportData_Room
                         Dim building_type As String = CType(datarow("室・系統"), String)
 
                         '棟・工区・建物用途と室・系統の組み合わせでデータテーブル名作成
-                        Dim tname As String
+                        Dim table_name As String
                         ' Example: "店舗" and "１階 便所" give the table name "店舗-１階 便所".
-                        tname = room_type & "-" & building_type
+                        table_name = room_type & "-" & building_type
 
                         '帳票データをデータテーブル毎に設定
-                        If settings.Contains(tname) = True Then
+                        If settings.Contains(table_name) = True Then
                             Dim newdatarow As DataRow
-                            newdatarow = report_dataset_temp.Tables(tname).NewRow
+                            newdatarow = report_dataset_temp.Tables(table_name).NewRow
                             newdatarow.ItemArray = datarow.ItemArray.Clone()
-                            report_dataset_temp.Tables(tname).Rows.Add(newdatarow)
+                            report_dataset_temp.Tables(table_name).Rows.Add(newdatarow)
                         Else
                             Dim newtable As DataTable
                             ' Clone copies the schema only, giving each group the columns of
                             ' 帳票データテーブル.
                             newtable = m_ReportDataSet.Tables("帳票データテーブル").Clone()
                             newtable.Clear()
-                            newtable.TableName = tname
+                            newtable.TableName = table_name
 
                             Dim newdatarow As DataRow
                             newdatarow = newtable.NewRow
                             newdatarow.ItemArray = datarow.ItemArray.Clone()
                             newtable.Rows.Add(newdatarow)
                             report_dataset_temp.Tables.Add(newtable)
-                            settings.Add(tname)
+                            settings.Add(table_name)
                         End If
                     End If
                 End If
@@ -505,38 +505,36 @@ Public Class FormConfirmReportData_Room
 
                         ' 測定時間設定 is in minutes. 0 prints "フリー", values below 120 print as minutes,
                         ' and from 120 up they print as hours with any fraction, e.g. 150 becomes
-                        ' "2.5時間". The detail panel and the CSV export format the same value with
-                        ' other thresholds or whole hours.
-                        Dim tt As Integer = CType(data_row.Item("測定時間設定"), Integer)
-                        Dim ttt As String = ""
-                        If tt = 0 Then
-                            ttt = "フリー"
-                        ElseIf tt < 120 Then
-                            ttt = tt.ToString() & "分"
+                        ' "2.5時間". The detail panel formats the same value from another threshold.
+                        Dim time_setting As Integer = CType(data_row.Item("測定時間設定"), Integer)
+                        Dim time_setting_str As String = ""
+                        If time_setting = 0 Then
+                            time_setting_str = "フリー"
+                        ElseIf time_setting < 120 Then
+                            time_setting_str = time_setting.ToString() & "分"
                         Else
-                            ttt = (tt / 60).ToString & "時間"
+                            time_setting_str = (time_setting / 60).ToString & "時間"
                         End If
 
-                        Dim ss As String = ""
                         ' 水圧 rows show the criterion as a percentage and the result as start/end
                         ' pressure. Every other type shows millimetres and the water-level change.
                         ' Example: 10 minutes and 判定指数 5 on a 水圧 row give "10分/-5.0%".
                         If data_row.Item("試験種別") = "水圧" Then
                             ' A zero time setting or a zero criterion prints the full-width dash
                             ' instead of a criterion.
-                            If tt = 0 Or data_row.Item("判定指数") = 0 Then
-                                data_row_page.Item("データ1_試験時間_判定基準") = ttt & "/－"
+                            If time_setting = 0 Or data_row.Item("判定指数") = 0 Then
+                                data_row_page.Item("データ1_試験時間_判定基準") = time_setting_str & "/－"
                             Else
-                                data_row_page.Item("データ1_試験時間_判定基準") = ttt & "/" & "-" & CType(data_row.Item("判定指数"), Double).ToString("0.0") & "%"
+                                data_row_page.Item("データ1_試験時間_判定基準") = time_setting_str & "/" & "-" & CType(data_row.Item("判定指数"), Double).ToString("0.0") & "%"
                             End If
                             ' Example: 初圧 1.77 and 終圧 1.76 give "1.77/1.76".
                             data_row_page.Item("データ1_測定結果") = CType(data_row.Item("初圧"), Double).ToString("0.00") _
                              & "/" & CType(data_row.Item("終圧"), Double).ToString("0.00")
                         Else
-                            If tt = 0 Or data_row.Item("判定指数") = 0 Then
-                                data_row_page.Item("データ1_試験時間_判定基準") = ttt & "/－"
+                            If time_setting = 0 Or data_row.Item("判定指数") = 0 Then
+                                data_row_page.Item("データ1_試験時間_判定基準") = time_setting_str & "/－"
                             Else
-                                data_row_page.Item("データ1_試験時間_判定基準") = ttt & "/" & "-" & CType(data_row.Item("判定指数"), Double).ToString("0.0") & "mm"
+                                data_row_page.Item("データ1_試験時間_判定基準") = time_setting_str & "/" & "-" & CType(data_row.Item("判定指数"), Double).ToString("0.0") & "mm"
                             End If
                             data_row_page.Item("データ1_測定結果") = CType(data_row.Item("水位変化"), Double).ToString("0.0")
 
@@ -574,30 +572,29 @@ Public Class FormConfirmReportData_Room
                         data_row_page.Item("データ2_試験担当者") = data_row.Item("試験担当者")
 
 
-                        Dim tt As Integer = CType(data_row.Item("測定時間設定"), Integer)
-                        Dim ttt As String = ""
-                        If tt = 0 Then
-                            ttt = "フリー"
-                        ElseIf tt < 120 Then
-                            ttt = tt.ToString() & "分"
+                        Dim time_setting As Integer = CType(data_row.Item("測定時間設定"), Integer)
+                        Dim time_setting_str As String = ""
+                        If time_setting = 0 Then
+                            time_setting_str = "フリー"
+                        ElseIf time_setting < 120 Then
+                            time_setting_str = time_setting.ToString() & "分"
                         Else
-                            ttt = (tt / 60).ToString & "時間"
+                            time_setting_str = (time_setting / 60).ToString & "時間"
                         End If
 
-                        Dim ss As String = ""
                         If data_row.Item("試験種別") = "水圧" Then
-                            If tt = 0 Or data_row.Item("判定指数") = 0 Then
-                                data_row_page.Item("データ2_試験時間_判定基準") = ttt & "/－"
+                            If time_setting = 0 Or data_row.Item("判定指数") = 0 Then
+                                data_row_page.Item("データ2_試験時間_判定基準") = time_setting_str & "/－"
                             Else
-                                data_row_page.Item("データ2_試験時間_判定基準") = ttt & "/" & "-" & CType(data_row.Item("判定指数"), Double).ToString("0.0") & "%"
+                                data_row_page.Item("データ2_試験時間_判定基準") = time_setting_str & "/" & "-" & CType(data_row.Item("判定指数"), Double).ToString("0.0") & "%"
                             End If
                             data_row_page.Item("データ2_測定結果") = CType(data_row.Item("初圧"), Double).ToString("0.00") _
                                                          & "/" & CType(data_row.Item("終圧"), Double).ToString("0.00")
                         Else
-                            If tt = 0 Or data_row.Item("判定指数") = 0 Then
-                                data_row_page.Item("データ2_試験時間_判定基準") = ttt & "/－"
+                            If time_setting = 0 Or data_row.Item("判定指数") = 0 Then
+                                data_row_page.Item("データ2_試験時間_判定基準") = time_setting_str & "/－"
                             Else
-                                data_row_page.Item("データ2_試験時間_判定基準") = ttt & "/" & "-" & CType(data_row.Item("判定指数"), Double).ToString("0.0") & "mm"
+                                data_row_page.Item("データ2_試験時間_判定基準") = time_setting_str & "/" & "-" & CType(data_row.Item("判定指数"), Double).ToString("0.0") & "mm"
                             End If
                             data_row_page.Item("データ2_測定結果") = CType(data_row.Item("水位変化"), Double).ToString("0.0")
 
@@ -633,30 +630,29 @@ Public Class FormConfirmReportData_Room
                         data_row_page.Item("データ3_試験担当者") = data_row.Item("試験担当者")
 
 
-                        Dim tt As Integer = CType(data_row.Item("測定時間設定"), Integer)
-                        Dim ttt As String = ""
-                        If tt = 0 Then
-                            ttt = "フリー"
-                        ElseIf tt < 120 Then
-                            ttt = tt.ToString() & "分"
+                        Dim time_setting As Integer = CType(data_row.Item("測定時間設定"), Integer)
+                        Dim time_setting_str As String = ""
+                        If time_setting = 0 Then
+                            time_setting_str = "フリー"
+                        ElseIf time_setting < 120 Then
+                            time_setting_str = time_setting.ToString() & "分"
                         Else
-                            ttt = (tt / 60).ToString & "時間"
+                            time_setting_str = (time_setting / 60).ToString & "時間"
                         End If
 
-                        Dim ss As String = ""
                         If data_row.Item("試験種別") = "水圧" Then
-                            If tt = 0 Or data_row.Item("判定指数") = 0 Then
-                                data_row_page.Item("データ3_試験時間_判定基準") = ttt & "/－"
+                            If time_setting = 0 Or data_row.Item("判定指数") = 0 Then
+                                data_row_page.Item("データ3_試験時間_判定基準") = time_setting_str & "/－"
                             Else
-                                data_row_page.Item("データ3_試験時間_判定基準") = ttt & "/" & "-" & CType(data_row.Item("判定指数"), Double).ToString("0.0") & "%"
+                                data_row_page.Item("データ3_試験時間_判定基準") = time_setting_str & "/" & "-" & CType(data_row.Item("判定指数"), Double).ToString("0.0") & "%"
                             End If
                             data_row_page.Item("データ3_測定結果") = CType(data_row.Item("初圧"), Double).ToString("0.00") _
                              & "/" & CType(data_row.Item("終圧"), Double).ToString("0.00")
                         Else
-                            If tt = 0 Or data_row.Item("判定指数") = 0 Then
-                                data_row_page.Item("データ3_試験時間_判定基準") = ttt & "/－"
+                            If time_setting = 0 Or data_row.Item("判定指数") = 0 Then
+                                data_row_page.Item("データ3_試験時間_判定基準") = time_setting_str & "/－"
                             Else
-                                data_row_page.Item("データ3_試験時間_判定基準") = ttt & "/" & "-" & CType(data_row.Item("判定指数"), Double).ToString("0.0") & "mm"
+                                data_row_page.Item("データ3_試験時間_判定基準") = time_setting_str & "/" & "-" & CType(data_row.Item("判定指数"), Double).ToString("0.0") & "mm"
                             End If
                             data_row_page.Item("データ3_測定結果") = CType(data_row.Item("水位変化"), Double).ToString("0.0")
 
@@ -692,30 +688,29 @@ Public Class FormConfirmReportData_Room
                         data_row_page.Item("データ4_試験担当者") = data_row.Item("試験担当者")
 
 
-                        Dim tt As Integer = CType(data_row.Item("測定時間設定"), Integer)
-                        Dim ttt As String = ""
-                        If tt = 0 Then
-                            ttt = "フリー"
-                        ElseIf tt < 120 Then
-                            ttt = tt.ToString() & "分"
+                        Dim time_setting As Integer = CType(data_row.Item("測定時間設定"), Integer)
+                        Dim time_setting_str As String = ""
+                        If time_setting = 0 Then
+                            time_setting_str = "フリー"
+                        ElseIf time_setting < 120 Then
+                            time_setting_str = time_setting.ToString() & "分"
                         Else
-                            ttt = (tt / 60).ToString & "時間"
+                            time_setting_str = (time_setting / 60).ToString & "時間"
                         End If
 
-                        Dim ss As String = ""
                         If data_row.Item("試験種別") = "水圧" Then
-                            If tt = 0 Or data_row.Item("判定指数") = 0 Then
-                                data_row_page.Item("データ4_試験時間_判定基準") = ttt & "/－"
+                            If time_setting = 0 Or data_row.Item("判定指数") = 0 Then
+                                data_row_page.Item("データ4_試験時間_判定基準") = time_setting_str & "/－"
                             Else
-                                data_row_page.Item("データ4_試験時間_判定基準") = ttt & "/" & "-" & CType(data_row.Item("判定指数"), Double).ToString("0.0") & "%"
+                                data_row_page.Item("データ4_試験時間_判定基準") = time_setting_str & "/" & "-" & CType(data_row.Item("判定指数"), Double).ToString("0.0") & "%"
                             End If
                             data_row_page.Item("データ4_測定結果") = CType(data_row.Item("初圧"), Double).ToString("0.00") _
                                                          & "/" & CType(data_row.Item("終圧"), Double).ToString("0.00")
                         Else
-                            If tt = 0 Or data_row.Item("判定指数") = 0 Then
-                                data_row_page.Item("データ4_試験時間_判定基準") = ttt & "/－"
+                            If time_setting = 0 Or data_row.Item("判定指数") = 0 Then
+                                data_row_page.Item("データ4_試験時間_判定基準") = time_setting_str & "/－"
                             Else
-                                data_row_page.Item("データ4_試験時間_判定基準") = ttt & "/" & "-" & CType(data_row.Item("判定指数"), Double).ToString("0.0") & "mm"
+                                data_row_page.Item("データ4_試験時間_判定基準") = time_setting_str & "/" & "-" & CType(data_row.Item("判定指数"), Double).ToString("0.0") & "mm"
                             End If
                             data_row_page.Item("データ4_測定結果") = CType(data_row.Item("水位変化"), Double).ToString("0.0")
 
@@ -1553,14 +1548,14 @@ Public Class FormConfirmReportData_Room
                                 ElseIf col = "測定時間設定" Then
                                     '試験時間
 
-                                    Dim tt As Integer = CType(row(col), Integer)
+                                    Dim time_setting As Integer = CType(row(col), Integer)
                                     ' Hours from 120 minutes: 150 gives "2.5時間", as in the report.
-                                    If tt = 0 Then
+                                    If time_setting = 0 Then
                                         str &= "フリー,"
-                                    ElseIf tt < 120 Then
-                                        str &= tt.ToString() & "分,"
+                                    ElseIf time_setting < 120 Then
+                                        str &= time_setting.ToString() & "分,"
                                     Else
-                                        str &= (tt / 60).ToString & "時間,"
+                                        str &= (time_setting / 60).ToString & "時間,"
                                     End If
                                 Else
                                     ' Quoted, so a comma or line break in a note or name stays in its field.
@@ -1618,15 +1613,15 @@ Public Class FormConfirmReportData_Room
                     If IsNothing(current_datarow) <> True Then
 
                         '現在行の配管用途コンボボックスで選択されているテキストを取得
-                        Dim current_pipng_type As String
-                        current_pipng_type = CType(current_datarow("配管用途"), String)
+                        Dim current_piping_type As String
+                        current_piping_type = CType(current_datarow("配管用途"), String)
 
 
                         '設定から対応する配管用途を検索
                         Dim rows As System.Data.DataRow()
 
 
-                        rows = m_ReportSettingDataSet.Tables("配管用途テーブル").Select("配管用途='" & current_pipng_type.Replace("'", "''") & "' AND 配管材料選択=True")
+                        rows = m_ReportSettingDataSet.Tables("配管用途テーブル").Select("配管用途='" & current_piping_type.Replace("'", "''") & "' AND 配管材料選択=True")
 
                         ' A use with no selected material, or a use not in the settings, falls
                         ' back to every name in the pipe material master.
@@ -1715,15 +1710,15 @@ Public Class FormConfirmReportData_Room
 
                         '現在行の配管用途・配管材料コンボボックスで選択されているテキストを取得し
                         '設定から対応する配管用途を検索
-                        Dim current_matekial As String = ""
+                        Dim current_material As String = ""
                         ' A DBNull material becomes "". That matches no setting, so the list falls
                         ' back to all joint types.
                         If IsDBNull(DataGridView1.Rows(row_index).Cells(4).Value) = False Then
-                            current_matekial = CType(DataGridView1.Rows(row_index).Cells(4).Value, String)
+                            current_material = CType(DataGridView1.Rows(row_index).Cells(4).Value, String)
                         End If
 
                         Dim rows2 As System.Data.DataRow()
-                        rows2 = m_ReportSettingDataSet.Tables("配管用途テーブル").Select("配管用途='" & current_pipng_type.Replace("'", "''") & "' AND 配管材料='" & current_matekial.Replace("'", "''") & "' AND 配管材料選択=True")
+                        rows2 = m_ReportSettingDataSet.Tables("配管用途テーブル").Select("配管用途='" & current_piping_type.Replace("'", "''") & "' AND 配管材料='" & current_material.Replace("'", "''") & "' AND 配管材料選択=True")
 
                         If rows2.Count = 0 Then
 
@@ -2328,10 +2323,10 @@ Public Class FormConfirmReportData_Room
             ' Timer1 later clears the cell and reopens it.
             Try
                 If e.FormattedValue <> "" And e.FormattedValue <> "-" Then
-                    Dim flat_result_dummy As Double
-                    flat_result_dummy = System.Convert.ToDouble(e.FormattedValue)
+                    Dim float_result As Double
+                    float_result = System.Convert.ToDouble(e.FormattedValue)
 
-                    If flat_result_dummy >= 10000 Then
+                    If float_result >= 10000 Then
                         '10000以上なら、エラー
                         MessageBox.Show("入力されたデータが無効です。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         dgv1.CancelEdit()
@@ -2360,12 +2355,12 @@ Public Class FormConfirmReportData_Room
 
             Try
                 If e.FormattedValue <> "" And e.FormattedValue <> "-" Then
-                    Dim int_result_dummy As Double
+                    Dim int_result As Double
                     ' Convert.ToInt32 on a string throws for "1.5", so a 接合数 or 漏水数 with a
                     ' fraction goes to the Catch and is rejected.
-                    int_result_dummy = System.Convert.ToInt32(e.FormattedValue)
+                    int_result = System.Convert.ToInt32(e.FormattedValue)
 
-                    If int_result_dummy >= 10000 Then
+                    If int_result >= 10000 Then
                         '10000以上なら、エラー
                         MessageBox.Show("入力されたデータが無効です。", "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         dgv1.CancelEdit()

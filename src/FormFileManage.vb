@@ -97,71 +97,71 @@ Public Class FormFileManage
         ' 試験データを変数に順次格納
         For Each row As DataRow In tempTestDataTable.Rows
 
-            Dim moldNumber As Integer
-            Dim moldKeyword As String
+            Dim buildingTypeNumber As Integer
+            Dim buildingTypeKeyword As String
 
-            Dim equTypeNumber As Integer
-            Dim equTypeKeyword As String
+            Dim roomTypeNumber As Integer
+            Dim roomTypeKeyword As String
 
-            Dim usageNumber As Integer
-            Dim usageKeyword As String
+            Dim pipeUseNumber As Integer
+            Dim pipeUseKeyword As String
 
             Dim userID As String
 
             ' DataGridViewに「選択」チェックをつけない
             row.Item("選択") = False
 
-            ' モールド（棟・工区・建物用途）から登録Noを取得
-            moldNumber = CInt(row.Item("棟・工区・建物用途_登録No"))
+            ' 棟・工区・建物用途から登録Noを取得
+            buildingTypeNumber = CInt(row.Item("棟・工区・建物用途_登録No"))
             ' A registration number of 0 or more is looked up by number; a negative number falls
             ' back to a lookup by keyword. The same rule applies to room/system and pipe use
             ' below.
-            moldKeyword = CStr(row.Item("棟・工区・建物用途_キーワード"))
+            buildingTypeKeyword = CStr(row.Item("棟・工区・建物用途_キーワード"))
 
             ' 登録Noが0以上なら「棟・工区・建物用途」名称を取得
-            If moldNumber >= 0 Then
-                Dim moldName As String = ""
+            If buildingTypeNumber >= 0 Then
+                Dim buildingTypeName As String = ""
                 ' 棟・工区・建物用途名称変換
-                row.Item("棟・工区・建物用途変換結果") = ModuleMasterDataManage.FindBuildingTypeNameByNo(moldNumber, moldName)
-                row.Item("棟・工区・建物用途") = moldName
+                row.Item("棟・工区・建物用途変換結果") = ModuleMasterDataManage.FindBuildingTypeNameByNo(buildingTypeNumber, buildingTypeName)
+                row.Item("棟・工区・建物用途") = buildingTypeName
             Else
-                Dim moldName As String = ""
+                Dim buildingTypeName As String = ""
                 ' 棟・工区・建物用途名称変換
-                row.Item("棟・工区・建物用途変換結果") = ModuleMasterDataManage.FindBuildingTypeNameByKeyword(moldKeyword, moldName)
-                row.Item("棟・工区・建物用途") = moldName
+                row.Item("棟・工区・建物用途変換結果") = ModuleMasterDataManage.FindBuildingTypeNameByKeyword(buildingTypeKeyword, buildingTypeName)
+                row.Item("棟・工区・建物用途") = buildingTypeName
             End If
 
-            ' 機器種別（室・系統）から登録Noを取得
-            equTypeNumber = CInt(row.Item("室・系統_登録No"))
-            equTypeKeyword = CStr(row.Item("室・系統_キーワード"))
+            ' 室・系統から登録Noを取得
+            roomTypeNumber = CInt(row.Item("室・系統_登録No"))
+            roomTypeKeyword = CStr(row.Item("室・系統_キーワード"))
 
             ' 登録Noが0以上なら「室・系統」名称を取得
-            If equTypeNumber >= 0 Then
+            If roomTypeNumber >= 0 Then
                 Dim roomTypeName As String = ""
                 ' 室・系統名称変換
-                row.Item("室・系統変換結果") = ModuleMasterDataManage.FindRoomTypeNameByNo(equTypeNumber, roomTypeName)
+                row.Item("室・系統変換結果") = ModuleMasterDataManage.FindRoomTypeNameByNo(roomTypeNumber, roomTypeName)
                 row.Item("室・系統") = roomTypeName
             Else
                 Dim roomTypeName As String = ""
                 ' 室・系統名称変換
-                row.Item("室・系統変換結果") = ModuleMasterDataManage.FindRoomTypeNameByKeyword(equTypeKeyword, roomTypeName)
+                row.Item("室・系統変換結果") = ModuleMasterDataManage.FindRoomTypeNameByKeyword(roomTypeKeyword, roomTypeName)
                 row.Item("室・系統") = roomTypeName
             End If
 
             ' 配管用途から登録Noを取得
-            usageNumber = CInt(row.Item("配管用途_登録No"))
-            usageKeyword = CStr(row.Item("配管用途_キーワード"))
+            pipeUseNumber = CInt(row.Item("配管用途_登録No"))
+            pipeUseKeyword = CStr(row.Item("配管用途_キーワード"))
 
             ' 登録Noが0以上なら「配管用途」名称を取得
-            If usageNumber >= 0 Then
+            If pipeUseNumber >= 0 Then
                 Dim pipeUseName As String = ""
                 ' 配管用途名称変換
-                row.Item("配管用途変換結果") = ModuleMasterDataManage.FindPipeUseNameByNo(usageNumber, pipeUseName)
+                row.Item("配管用途変換結果") = ModuleMasterDataManage.FindPipeUseNameByNo(pipeUseNumber, pipeUseName)
                 row.Item("配管用途") = pipeUseName
             Else
                 Dim pipeUseName As String = ""
                 ' 配管用途名称変換
-                row.Item("配管用途変換結果") = ModuleMasterDataManage.FindPipeUseNameByKeyword(usageKeyword, pipeUseName)
+                row.Item("配管用途変換結果") = ModuleMasterDataManage.FindPipeUseNameByKeyword(pipeUseKeyword, pipeUseName)
                 row.Item("配管用途") = pipeUseName
             End If
 

@@ -56,9 +56,9 @@ Public Class FormGetData
 
         '試験データ読み込み
         Dim ret As Boolean
-        Dim ser As String = ""
+        Dim serial As String = ""
         ' Read runs on the UI thread while the worker only shows progress from DataCount.
-        ret = ModuleTestDataManager.Read(m_DeviceDrive, ser, m_TestDataTable)
+        ret = ModuleTestDataManager.Read(m_DeviceDrive, serial, m_TestDataTable)
         m_ReadingFlag = False
         ' Pumps messages until the worker has closed the splash, so the splash is gone before any
         ' message box appears.
@@ -76,7 +76,7 @@ Public Class FormGetData
 
         m_GetDataFlag = True
         m_SavedFlag = False
-        SerialLabel.Text = ser
+        SerialLabel.Text = serial
 
     End Sub
 
@@ -344,7 +344,6 @@ Public Class FormGetData
                 chartcaption = "水位変化"
                 ytitle = "水位(mm)"
 
-                Dim ceiliing As Integer = 0
                 Dim floor As Integer = 0
 
                 If row("判定指数") = 0 Then

@@ -4,7 +4,6 @@
 '------------------------------------------------------------------------------
 Option Strict Off
 
-Imports ReportMaker.ModuleDataSet
 Imports ReportMaker.ModuleMasterDataManage
 Imports ReportMaker.ModuleSystemSetting
 

@@ -156,20 +156,20 @@ Public Class FormMainteData
                 For Each dr In deleteRow
 
                     ' The "index" column holds the file path that is deleted.
-                    Dim FileIndex As String = dr("index")
-                    Dim FilePath As String = "TKR10S"
+                    Dim TargetFilePath As String = dr("index")
+                    Dim FolderName As String = "TKR10S"
 
                     Try
-                        Dim FileList As String() = IO.Directory.GetFiles(m_DeviceDrive & FilePath)
-                        IO.File.Delete(FileIndex)
+                        Dim FileList As String() = IO.Directory.GetFiles(m_DeviceDrive & FolderName)
+                        IO.File.Delete(TargetFilePath)
                         Application.DoEvents()
                     Catch ex As Exception
                         deleteResult = False
                     End Try
 
                     Try
-                        Dim FileList2 As String() = IO.Directory.GetFiles(m_DeviceDrive & FilePath)
-                        IO.File.Exists(FileIndex)
+                        Dim FileList2 As String() = IO.Directory.GetFiles(m_DeviceDrive & FolderName)
+                        IO.File.Exists(TargetFilePath)
                         Application.DoEvents()
                     Catch ex As Exception
                         deleteResult = False

@@ -79,21 +79,21 @@ Public Class FormSelectReportData
             '室・系統別の選択
             Me.Visible = False
 
-            Dim DataSelectForm = New FormConfirmReportData_Room(tmp_dataset)
-            DataSelectForm.ShowDialog()
+            Dim confirmForm = New FormConfirmReportData_Room(tmp_dataset)
+            confirmForm.ShowDialog()
 
             ' When the confirm screen adds data, the grid is emptied, its returned table is kept
             ' for the next round, and Return is disabled. Otherwise the held rows are dropped and,
             ' after a save, the selected rows are marked as reported.
-            If (DataSelectForm.IsAddData = True) Then
+            If (confirmForm.IsAddData = True) Then
                 m_ReportDataSet.Tables("帳票データテーブル").Clear()
-                m_TmpDataTable = DataSelectForm.ReportDataTable
+                m_TmpDataTable = confirmForm.ReportDataTable
                 NotReportDataLabel.Visible = False
                 ReturnButton.Enabled = False
             Else
                 m_TmpDataTable.Clear()
                 ReturnButton.Enabled = True
-                If (DataSelectForm.IsSave = True) Then
+                If (confirmForm.IsSave = True) Then
                     UpdateMakeReportMaker()
                 End If
             End If
@@ -102,9 +102,9 @@ Public Class FormSelectReportData
             ' screen.
             m_ReportDataSet.Tables("帳票タイトルテーブル").Rows.Clear()
             Dim row = m_ReportDataSet.Tables("帳票タイトルテーブル").NewRow()
-            row("帳票タイトル") = DataSelectForm.ReportTitle
+            row("帳票タイトル") = confirmForm.ReportTitle
             m_ReportDataSet.Tables("帳票タイトルテーブル").Rows.Add(row)
-            DataSelectForm.Dispose()
+            confirmForm.Dispose()
 
             Me.Visible = True
 
@@ -112,27 +112,27 @@ Public Class FormSelectReportData
             '配管用途別の選択
             Me.Visible = False
 
-            Dim DataSelectForm = New FormConfirmReportData_PipeUse(tmp_dataset)
-            DataSelectForm.ShowDialog()
+            Dim confirmForm = New FormConfirmReportData_PipeUse(tmp_dataset)
+            confirmForm.ShowDialog()
 
-            If (DataSelectForm.IsAddData = True) Then
+            If (confirmForm.IsAddData = True) Then
                 m_ReportDataSet.Tables("帳票データテーブル").Clear()
-                m_TmpDataTable = DataSelectForm.ReportDataTable
+                m_TmpDataTable = confirmForm.ReportDataTable
                 NotReportDataLabel.Visible = False
                 ReturnButton.Enabled = False
             Else
                 m_TmpDataTable.Clear()
                 ReturnButton.Enabled = True
-                If (DataSelectForm.IsSave = True) Then
+                If (confirmForm.IsSave = True) Then
                     UpdateMakeReportMaker()
                 End If
             End If
 
             m_ReportDataSet.Tables("帳票タイトルテーブル").Rows.Clear()
             Dim row = m_ReportDataSet.Tables("帳票タイトルテーブル").NewRow()
-            row("帳票タイトル") = DataSelectForm.ReportTitle
+            row("帳票タイトル") = confirmForm.ReportTitle
             m_ReportDataSet.Tables("帳票タイトルテーブル").Rows.Add(row)
-            DataSelectForm.Dispose()
+            confirmForm.Dispose()
 
             Me.Visible = True
 
@@ -322,7 +322,7 @@ Public Class FormSelectReportData
     Private Sub ConvertTestDataToReportData(ByRef testdata_table As System.Data.DataTable, ByVal path As String)
         '試験データから帳票データへの変換
 
-        Dim replort_row As System.Data.DataRow
+        Dim report_row As System.Data.DataRow
         Dim tmp_str As String
 
         Dim building_type_no As Integer
@@ -338,29 +338,29 @@ Public Class FormSelectReportData
         Try
             For Each row As DataRow In testdata_table.Rows
 
-                replort_row = m_ReportDataSet.Tables("帳票データテーブル").NewRow()
+                report_row = m_ReportDataSet.Tables("帳票データテーブル").NewRow()
 
-                replort_row("index") = row("index")
-                replort_row("sub_index") = row("sub_index")
+                report_row("index") = row("index")
+                report_row("sub_index") = row("sub_index")
 
                 '試験データファイルパス
-                replort_row("試験データファイルパス") = path
+                report_row("試験データファイルパス") = path
                 '選択
-                replort_row("選択") = False
+                report_row("選択") = False
                 '帳票
-                replort_row("帳票") = row("帳票")
+                report_row("帳票") = row("帳票")
                 '機器判定
-                replort_row("機器判定") = row("機器判定")
+                report_row("機器判定") = row("機器判定")
                 ' Only an "OK" device result fills the final result and a leak count of 0. An
                 ' empty result shows as "-", and any other result leaves both unset.
                 If (row("機器判定") = "OK") Then
-                    replort_row("最終合否") = "OK"
-                    replort_row("漏水数") = 0
+                    report_row("最終合否") = "OK"
+                    report_row("漏水数") = 0
                 ElseIf (row("機器判定") = "") Then
-                    replort_row("機器判定") = "-"
+                    report_row("機器判定") = "-"
                 End If
                 '試験開始時刻
-                replort_row("試験開始時刻") = row("試験開始日")
+                report_row("試験開始時刻") = row("試験開始日")
 
                 '棟・工区・建物用途
                 building_type_no = CInt(row("棟・工区・建物用途_登録No"))
@@ -373,12 +373,12 @@ Public Class FormSelectReportData
                     ' tmp_str is reset before each lookup, so a name from the previous column
                     ' cannot carry over if the lookup leaves it unchanged.
                     tmp_str = ""
-                    replort_row("棟・工区・建物用途変換結果") = ModuleMasterDataManage.FindBuildingTypeNameByNo(building_type_no, tmp_str)
-                    replort_row("棟・工区・建物用途") = tmp_str
+                    report_row("棟・工区・建物用途変換結果") = ModuleMasterDataManage.FindBuildingTypeNameByNo(building_type_no, tmp_str)
+                    report_row("棟・工区・建物用途") = tmp_str
                 Else
                     tmp_str = ""
-                    replort_row("棟・工区・建物用途変換結果") = ModuleMasterDataManage.FindBuildingTypeNameByKeyword(building_type_keyword, tmp_str)
-                    replort_row("棟・工区・建物用途") = tmp_str
+                    report_row("棟・工区・建物用途変換結果") = ModuleMasterDataManage.FindBuildingTypeNameByKeyword(building_type_keyword, tmp_str)
+                    report_row("棟・工区・建物用途") = tmp_str
                 End If
 
                 '室・系統
@@ -386,12 +386,12 @@ Public Class FormSelectReportData
                 room_type_keyword = row("室・系統_キーワード")
                 If (room_type_no >= 0) Then
                     tmp_str = ""
-                    replort_row("室・系統変換結果") = ModuleMasterDataManage.FindRoomTypeNameByNo(room_type_no, tmp_str)
-                    replort_row("室・系統") = tmp_str
+                    report_row("室・系統変換結果") = ModuleMasterDataManage.FindRoomTypeNameByNo(room_type_no, tmp_str)
+                    report_row("室・系統") = tmp_str
                 Else
                     tmp_str = ""
-                    replort_row("室・系統変換結果") = ModuleMasterDataManage.FindRoomTypeNameByKeyword(room_type_keyword, tmp_str)
-                    replort_row("室・系統") = tmp_str
+                    report_row("室・系統変換結果") = ModuleMasterDataManage.FindRoomTypeNameByKeyword(room_type_keyword, tmp_str)
+                    report_row("室・系統") = tmp_str
                 End If
 
                 '配管用途
@@ -399,41 +399,41 @@ Public Class FormSelectReportData
                 pipe_use_keyword = row("配管用途_キーワード")
                 If (pipe_use_no >= 0) Then
                     tmp_str = ""
-                    replort_row("配管用途変換結果") = ModuleMasterDataManage.FindPipeUseNameByNo(pipe_use_no, tmp_str)
-                    replort_row("配管用途") = tmp_str
+                    report_row("配管用途変換結果") = ModuleMasterDataManage.FindPipeUseNameByNo(pipe_use_no, tmp_str)
+                    report_row("配管用途") = tmp_str
                 Else
                     tmp_str = ""
-                    replort_row("配管用途変換結果") = ModuleMasterDataManage.FindPipeUseNameByKeyword(pipe_use_keyword, tmp_str)
-                    replort_row("配管用途") = tmp_str
+                    report_row("配管用途変換結果") = ModuleMasterDataManage.FindPipeUseNameByKeyword(pipe_use_keyword, tmp_str)
+                    report_row("配管用途") = tmp_str
                 End If
 
                 '試験種別
-                replort_row("試験種別") = row("試験種別")
+                report_row("試験種別") = row("試験種別")
 
                 '担当者ID
-                replort_row("担当者ID") = row("担当者ID")
+                report_row("担当者ID") = row("担当者ID")
 
                 '担当者
                 Dim tmp_id_str As String = row("担当者ID")
                 ' The name stays empty when no user is found for the ID.
                 Dim tmp_name As String = ""
                 ModuleMasterDataManage.FindUserName(tmp_id_str, tmp_name)
-                replort_row("試験担当者") = tmp_name
+                report_row("試験担当者") = tmp_name
 
                 '試験機シリアル
-                replort_row("試験機シリアル") = row("試験機シリアル")
+                report_row("試験機シリアル") = row("試験機シリアル")
 
                 '測定時間設定
-                replort_row("測定時間設定") = row("測定時間設定")
+                report_row("測定時間設定") = row("測定時間設定")
 
                 '判定指数
-                replort_row("判定指数") = row("判定指数")
+                report_row("判定指数") = row("判定指数")
 
                 '配管材料
-                replort_row("配管材料") = ""
+                report_row("配管材料") = ""
 
                 '接合種別
-                replort_row("接合種別") = ""
+                report_row("接合種別") = ""
 
                 '備考
                 Dim tmp_note As String = ""
@@ -445,29 +445,29 @@ Public Class FormSelectReportData
                     End If
                 End If
 
-                replort_row("備考") = tmp_note
+                report_row("備考") = tmp_note
                 If (tmp_note <> "") Then
-                    replort_row("備考有無") = "有"
+                    report_row("備考有無") = "有"
                 Else
-                    replort_row("備考有無") = ""
+                    report_row("備考有無") = ""
                 End If
 
                 '写真有無
-                replort_row("写真有無") = ""
+                report_row("写真有無") = ""
 
                 '初圧
-                replort_row("初圧") = row("初圧")
+                report_row("初圧") = row("初圧")
                 '終圧
-                replort_row("終圧") = row("終圧")
+                report_row("終圧") = row("終圧")
                 '水位変化
-                replort_row("水位変化") = row("水位変化")
+                report_row("水位変化") = row("水位変化")
 
                 'データ
-                replort_row("データ") = row("データ")
+                report_row("データ") = row("データ")
                 'グラフ
-                replort_row("グラフ") = row("グラフ")
+                report_row("グラフ") = row("グラフ")
 
-                m_ReportDataSet.Tables("帳票データテーブル").Rows.Add(replort_row)
+                m_ReportDataSet.Tables("帳票データテーブル").Rows.Add(report_row)
             Next
 
         Catch ex As Exception
@@ -718,46 +718,46 @@ Public Class FormSelectReportData
         ' Items are set per cell rather than per column, because each row may need its own
         ' non-master value. With no rows nothing happens.
         For index = 0 To row_count - 1
-            Dim cba4 As DataGridViewComboBoxCell = DataGridView1.Rows(index).Cells("Column4")
-            cba4.Items.Clear()
-            Dim bdt = ModuleMasterDataManage.GetBuildingTypeMaster()
-            For Each row In bdt.Rows
-                cba4.Items.Add(CStr(row("名称")))
+            Dim buildingTypeCell As DataGridViewComboBoxCell = DataGridView1.Rows(index).Cells("Column4")
+            buildingTypeCell.Items.Clear()
+            Dim buildingTypeTable = ModuleMasterDataManage.GetBuildingTypeMaster()
+            For Each row In buildingTypeTable.Rows
+                buildingTypeCell.Items.Add(CStr(row("名称")))
             Next
             ' A value from the file that is not in the master list is put first in the items, so
             ' the cell can still show it without a DataError.
-            If (cba4.Items.Contains(DataGridView1.Rows(index).Cells("Column4").Value) = False) Then
-                cba4.Items.Insert(0, DataGridView1.Rows(index).Cells("Column4").Value)
+            If (buildingTypeCell.Items.Contains(DataGridView1.Rows(index).Cells("Column4").Value) = False) Then
+                buildingTypeCell.Items.Insert(0, DataGridView1.Rows(index).Cells("Column4").Value)
             End If
 
-            Dim cba5 As DataGridViewComboBoxCell = DataGridView1.Rows(index).Cells("Column5")
-            cba5.Items.Clear()
-            Dim rt = ModuleMasterDataManage.GetRoomTypeMaster()
-            For Each row In rt.Rows
-                cba5.Items.Add(CStr(row("名称")))
+            Dim roomTypeCell As DataGridViewComboBoxCell = DataGridView1.Rows(index).Cells("Column5")
+            roomTypeCell.Items.Clear()
+            Dim roomTypeTable = ModuleMasterDataManage.GetRoomTypeMaster()
+            For Each row In roomTypeTable.Rows
+                roomTypeCell.Items.Add(CStr(row("名称")))
             Next
-            If (cba5.Items.Contains(DataGridView1.Rows(index).Cells("Column5").Value) = False) Then
-                cba5.Items.Insert(0, DataGridView1.Rows(index).Cells("Column5").Value)
+            If (roomTypeCell.Items.Contains(DataGridView1.Rows(index).Cells("Column5").Value) = False) Then
+                roomTypeCell.Items.Insert(0, DataGridView1.Rows(index).Cells("Column5").Value)
             End If
 
-            Dim cba6 As DataGridViewComboBoxCell = DataGridView1.Rows(index).Cells("Column6")
-            cba6.Items.Clear()
-            Dim pu = ModuleMasterDataManage.GetPipeUseMaster()
-            For Each row In pu.Rows
-                cba6.Items.Add(CStr(row("名称")))
+            Dim pipeUseCell As DataGridViewComboBoxCell = DataGridView1.Rows(index).Cells("Column6")
+            pipeUseCell.Items.Clear()
+            Dim pipeUseTable = ModuleMasterDataManage.GetPipeUseMaster()
+            For Each row In pipeUseTable.Rows
+                pipeUseCell.Items.Add(CStr(row("名称")))
             Next
-            If (cba6.Items.Contains(DataGridView1.Rows(index).Cells("Column6").Value) = False) Then
-                cba6.Items.Insert(0, DataGridView1.Rows(index).Cells("Column6").Value)
+            If (pipeUseCell.Items.Contains(DataGridView1.Rows(index).Cells("Column6").Value) = False) Then
+                pipeUseCell.Items.Insert(0, DataGridView1.Rows(index).Cells("Column6").Value)
             End If
 
-            Dim cb9 As DataGridViewComboBoxCell = DataGridView1.Rows(index).Cells("Column9")
-            cb9.Items.Clear()
+            Dim userNameCell As DataGridViewComboBoxCell = DataGridView1.Rows(index).Cells("Column9")
+            userNameCell.Items.Clear()
             Dim userdata = ModuleMasterDataManage.GetUserIdMaster()
             For Each row In userdata.Rows
-                cb9.Items.Add(CStr(row("名前")))
+                userNameCell.Items.Add(CStr(row("名前")))
             Next
-            If (cb9.Items.Contains(DataGridView1.Rows(index).Cells("Column9").Value) = False) Then
-                cb9.Items.Insert(0, DataGridView1.Rows(index).Cells("Column9").Value)
+            If (userNameCell.Items.Contains(DataGridView1.Rows(index).Cells("Column9").Value) = False) Then
+                userNameCell.Items.Insert(0, DataGridView1.Rows(index).Cells("Column9").Value)
             End If
         Next
     End Sub
@@ -883,60 +883,60 @@ Public Class FormSelectReportData
     '-------------------------------------------------------------------------------
     Private Sub DataGridView1_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.ColumnHeaderMouseClick
         '昇順・降順の切り替え
-        Dim targetname As String = ""
-        Dim targetname2 As String = ""
+        Dim gridColumnName As String = ""
+        Dim dataColumnName As String = ""
         Select Case e.ColumnIndex
             ' These indexes follow the designer column order, with 0 being the check box column.
             ' Reordering the columns breaks this mapping.
             Case 1 '帳票
-                targetname = "Column10"
-                targetname2 = "帳票"
+                gridColumnName = "Column10"
+                dataColumnName = "帳票"
 
             Case 2 '機器判定
-                targetname = "Column2"
-                targetname2 = "機器判定"
+                gridColumnName = "Column2"
+                dataColumnName = "機器判定"
 
             Case 3 '試験開始時刻
-                targetname = "Column3"
-                targetname2 = "試験開始時刻"
+                gridColumnName = "Column3"
+                dataColumnName = "試験開始時刻"
 
             Case 4 '棟・工区・建物用途
-                targetname = "Column4"
-                targetname2 = "棟・工区・建物用途"
+                gridColumnName = "Column4"
+                dataColumnName = "棟・工区・建物用途"
 
             Case 5 '室・系統
-                targetname = "Column5"
-                targetname2 = "室・系統"
+                gridColumnName = "Column5"
+                dataColumnName = "室・系統"
 
             Case 6 '配管用途
-                targetname = "Column6"
-                targetname2 = "配管用途"
+                gridColumnName = "Column6"
+                dataColumnName = "配管用途"
 
             Case 7 '試験種別
-                targetname = "Column7"
-                targetname2 = "試験種別"
+                gridColumnName = "Column7"
+                dataColumnName = "試験種別"
 
             Case 8 '担当者ID
-                targetname = "Column8"
-                targetname2 = "担当者ID"
+                gridColumnName = "Column8"
+                dataColumnName = "担当者ID"
 
             Case 9 '試験担当者
-                targetname = "Column9"
-                targetname2 = "試験担当者"
+                gridColumnName = "Column9"
+                dataColumnName = "試験担当者"
 
             Case Else
                 Exit Sub
         End Select
 
-        Dim tdv As DataView = DirectCast(DataGridView1.DataSource, DataView)
+        Dim gridDataView As DataView = DirectCast(DataGridView1.DataSource, DataView)
         ' Descending switches to ascending and any other state to descending, so the first click
         ' sorts descending.
-        If (DataGridView1.Columns(targetname).HeaderCell.SortGlyphDirection = SortOrder.Descending) Then
-            tdv.Sort = targetname2 + " ASC"
-            DataGridView1.Columns(targetname).HeaderCell.SortGlyphDirection = SortOrder.Ascending
+        If (DataGridView1.Columns(gridColumnName).HeaderCell.SortGlyphDirection = SortOrder.Descending) Then
+            gridDataView.Sort = dataColumnName + " ASC"
+            DataGridView1.Columns(gridColumnName).HeaderCell.SortGlyphDirection = SortOrder.Ascending
         Else
-            tdv.Sort = targetname2 + " DESC"
-            DataGridView1.Columns(targetname).HeaderCell.SortGlyphDirection = SortOrder.Descending
+            gridDataView.Sort = dataColumnName + " DESC"
+            DataGridView1.Columns(gridColumnName).HeaderCell.SortGlyphDirection = SortOrder.Descending
         End If
 
         ' Sorting moves different records into the grid rows, so each row's combo items are
