@@ -766,7 +766,7 @@ Public Class FormConfirmReportData_PipeUse
         ComboBoxEdit()
     End Sub
 
-    Private Sub RoomTypeComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PipeUseComboBox.SelectedIndexChanged
+    Private Sub PipeUseComboBox_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PipeUseComboBox.SelectedIndexChanged
         If m_Shown = True Then
             UpdateDataGridview()
         End If
@@ -977,7 +977,7 @@ Public Class FormConfirmReportData_PipeUse
     ''' that row gets its own text back. After RowsRemoved clears the box with no current row,
     ''' nothing is written.
     ''' </summary>
-    Private Sub TextBox1_TextChanged(sender As System.Object, e As System.EventArgs) Handles NoteTextBox.TextChanged
+    Private Sub NoteTextBox_TextChanged(sender As System.Object, e As System.EventArgs) Handles NoteTextBox.TextChanged
         '帳票データへ反映==========
         If IsNothing(DataGridView1.CurrentRow) = False Then
             Dim row As DataGridViewRow = DataGridView1.CurrentRow

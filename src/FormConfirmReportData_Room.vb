@@ -1201,7 +1201,7 @@ Public Class FormConfirmReportData_Room
     ''' <param name="sender">object</param>
     ''' <param name="e">DragEventArgs</param>
     ''' <remarks>DataGridView1で選択中の行の備考を書き換える</remarks>
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoteTextBox.TextChanged
+    Private Sub NoteTextBox_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoteTextBox.TextChanged
         '備考をデータテーブルに代入＆グリッドに再表示
 
         If IsNothing(DataGridView1.CurrentRow) <> True Then

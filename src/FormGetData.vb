@@ -606,7 +606,7 @@ Public Class FormGetData
 
     End Sub
 
-    Private Sub DataGridView1_DataError(sender As Object, e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles TestDataDataGridView.DataError
+    Private Sub TestDataDataGridView_DataError(sender As Object, e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles TestDataDataGridView.DataError
 
     End Sub
 

@@ -20,27 +20,27 @@ Public Class FormMainMenu
     ''' <summary>
     ''' Each hover handler fills the help line for its own button until MouseLeave clears it.
     ''' </summary>
-    Private Sub Button1_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetDataButton.MouseHover
+    Private Sub GetDataButton_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GetDataButton.MouseHover
         InfomationLabel.Text = "収集器データ取込" & vbCrLf & "収集器の試験データをパソコンに取り込みます。" & vbCrLf & "パソコンと収集器をUSBケーブルで接続してください。"
     End Sub
 
-    Private Sub Button2_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainteDataButton.MouseHover
+    Private Sub MainteDataButton_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainteDataButton.MouseHover
         InfomationLabel.Text = "収集器データ保守" & vbCrLf & "収集器の試験データの削除を行います。" & vbCrLf & "パソコンと収集器をUSBケーブルで接続してください。"
     End Sub
 
-    Private Sub Button3_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MakeReportButton.MouseHover
+    Private Sub MakeReportButton_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MakeReportButton.MouseHover
         InfomationLabel.Text = "帳票作成・印刷" & vbCrLf & "収集器から取り込んだデータファイルから、帳票を作成する" & vbCrLf & "試験データを指定し、帳票を編集作成・印刷します。"
     End Sub
 
-    Private Sub Button4_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResistMasterButton.MouseHover
+    Private Sub ResistMasterButton_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResistMasterButton.MouseHover
         InfomationLabel.Text = "マスタ登録" & vbCrLf & "担当者IDや帳票の作成に必要な各種データの登録を" & vbCrLf & "行います。"
     End Sub
 
-    Private Sub Button5_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManageFileButton.MouseHover
+    Private Sub ManageFileButton_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ManageFileButton.MouseHover
         InfomationLabel.Text = "試験データファイル管理" & vbCrLf & "収集器から取り込んだ試験データの編集や削除を行います。"
     End Sub
 
-    Private Sub Button6_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EndButton.MouseHover
+    Private Sub EndButton_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EndButton.MouseHover
         InfomationLabel.Text = "終了" & vbCrLf & "水圧・満水検査システム「みるみるくん」を終了します。"
     End Sub
 

@@ -15,7 +15,7 @@ Public Class FormMainteData
 
 
     '戻るボタン
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReturnButton.Click
+    Private Sub ReturnButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReturnButton.Click
         Me.Close()
     End Sub
 
@@ -228,7 +228,7 @@ Public Class FormMainteData
     ''' <summary>
     ''' An empty handler stops the grid's default error dialog for values it cannot format.
     ''' </summary>
-    Private Sub DataGridView1_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles TestDataDataGridView.DataError
+    Private Sub TestDataDataGridView_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles TestDataDataGridView.DataError
 
     End Sub
 

@@ -38,7 +38,7 @@ Public Class FormSelectAppendUpdate
     End Sub
 
     'キャンセルボタン
-    Private Sub CancelButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReturnButton.Click
+    Private Sub ReturnButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReturnButton.Click
         Me.DialogResult = DialogResult.Cancel
         Me.Close()
     End Sub

@@ -166,7 +166,7 @@ Public Class FormSelectReportData
     '　引数：なし
     '　戻値：なし
     '-------------------------------------------------------------------------------
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RoomRadioButton.CheckedChanged
+    Private Sub RoomRadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RoomRadioButton.CheckedChanged
 
         If (RoomRadioButton.Checked = True) Then
             RoomRadioButton.BackColor = Color.Gold
@@ -182,7 +182,7 @@ Public Class FormSelectReportData
     '　引数：なし
     '　戻値：なし
     '-------------------------------------------------------------------------------
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PipeRadioButton.CheckedChanged
+    Private Sub PipeRadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PipeRadioButton.CheckedChanged
 
         If (PipeRadioButton.Checked = True) Then
             PipeRadioButton.BackColor = Color.Gold
