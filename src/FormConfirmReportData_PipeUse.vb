@@ -817,8 +817,6 @@ Public Class FormConfirmReportData_PipeUse
                         ResultLabel.Text = dataRow("機器判定")
 
 
-                        ' TryCast gives Nothing for a DBNull データ, so such rows still fill the pane.
-                        Dim byteData() As Byte = TryCast(dataRow("データ"), Byte())
 
                         If dataRow("試験種別") = "水圧" Then
 
@@ -861,7 +859,6 @@ Public Class FormConfirmReportData_PipeUse
     Private Sub SetPicture(ByVal path As String)
         Try
 
-            Dim strExt As String = System.IO.Path.GetExtension(path)
             ' A file that is not an image throws here, before anything is changed.
             ' Read through File, whose paths Mono maps like the program's other backslash paths.
             Dim bmp As New Bitmap(Image.FromStream(System.IO.File.OpenRead(path)))
@@ -1668,7 +1665,6 @@ Public Class FormConfirmReportData_PipeUse
     Private Sub DataGridView1_ColumnHeaderMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.ColumnHeaderMouseClick
         Dim columnHeaderName As String = ""
         Dim ColumnName As String = ""
-        Dim sortOrderValue As Windows.Forms.SortOrder = Windows.Forms.SortOrder.Ascending
         ' Indexes follow the designer column order, where index 10 is column13 (最終合否) and 11 and
         ' 12 are column11 and column12.
         Select Case e.ColumnIndex

@@ -958,9 +958,6 @@ Public Class FormConfirmReportData_Room
                         '機器判定を表示
                         ResultLabel.Text = CType(data_row("機器判定"), String)
 
-                        Dim data_bytes() As Byte
-                        data_bytes = TryCast(data_row("データ"), Byte())
-
                         '開始圧力をセット
                         If data_row("試験種別") = "水圧" Then
                             WatarLevelLabel.Text = ""
@@ -1010,8 +1007,6 @@ Public Class FormConfirmReportData_Room
     Private Sub SetPicture(ByVal path As String)
 
         Try
-            Dim ext As String
-            ext = System.IO.Path.GetExtension(path)
             'ビットマップ画像を読み込む
             ' Read through File, whose paths Mono maps like the program's other backslash paths.
             Dim original_bmp As New System.Drawing.Bitmap(System.Drawing.Image.FromStream(System.IO.File.OpenRead(path)))
@@ -2168,7 +2163,6 @@ Public Class FormConfirmReportData_Room
                                                      ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.ColumnHeaderMouseClick
         Dim header As String = ""
         Dim colname As String = ""
-        Dim order As SortOrder = SortOrder.Ascending
 
 
         ' The case numbers follow the designer's column order, where Column13 (最終合否) sits at index
