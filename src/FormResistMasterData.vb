@@ -44,7 +44,7 @@ Public Class FormResistMasterData
     ''' One handler for all seven grids. Row headers show the 1-based row index, and the new row is
     ''' numbered too: 3 data rows plus the new row show 1 to 4.
     ''' </summary>
-    Private Sub DataGridView1_CellPainting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) _
+    Private Sub DataGridView_CellPainting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) _
     Handles PipeMaterialDataGridView.CellPainting, PipeUseDataGridView.CellPainting, RoomTypeDataGridView.CellPainting, BuildingTypeDataGridView.CellPainting, UserIDDataGridView.CellPainting, ConnectTypeDataGridView.CellPainting, ConstractionInfoDataGridView.CellPainting
         If e.ColumnIndex < 0 And e.RowIndex >= 0 Then
             ' 行ヘッダーの場合
