@@ -817,7 +817,6 @@ Public Class FormConfirmReportData_PipeUse
                         ResultLabel.Text = dataRow("機器判定")
 
 
-
                         If dataRow("試験種別") = "水圧" Then
 
 

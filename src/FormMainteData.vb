@@ -55,13 +55,27 @@ Public Class FormMainteData
             Exit Sub
         End If
 
+        Dim SerialString As String = ""
+
+        If ReadCollector(SerialString) = False Then
+            Exit Sub
+        End If
+
+        SerialLabel.Text = SerialString
+
+    End Sub
+
+    ''' <summary>
+    ''' Reads the collector into m_TestDataTable while the worker shows the progress message, and
+    ''' reports a collector that cannot be read. Returns Read's result.
+    ''' </summary>
+    Private Function ReadCollector(ByRef SerialString As String) As Boolean
+
         ' Set before the worker starts, because the worker closes the progress message as soon as
         ' it sees this flag False.
         m_ReadingFlag = True
 
         Dim RetBool As Boolean
-
-        Dim SerialString As String = ""
 
         BackgroundWorker1.RunWorkerAsync()
 
@@ -83,12 +97,11 @@ Public Class FormMainteData
                               "確認",
                               MessageBoxButtons.OK,
                               MessageBoxIcon.Error)
-            Exit Sub
         End If
 
-        SerialLabel.Text = SerialString
+        Return RetBool
 
-    End Sub
+    End Function
 
     '全て選択ボタン
     Private Sub SelectAllButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllButton.Click
@@ -187,32 +200,9 @@ Public Class FormMainteData
                 ' collector.
                 m_TestDataTable.Clear()
 
-                m_ReadingFlag = True
-
-                Dim RetBool As Boolean
-
                 Dim SerialString As String = ""
 
-                BackgroundWorker1.RunWorkerAsync()
-
-                RetBool = Read(m_DeviceDrive, SerialString, m_TestDataTable)
-
-                m_ReadingFlag = False
-
-                ' As after 接続, the progress message is closed first, so the error box below is not
-                ' hidden behind it.
-                While BackgroundWorker1.IsBusy = True
-                    System.Threading.Thread.Sleep(100)
-                    System.Windows.Forms.Application.DoEvents()
-                End While
-
-                If RetBool = False Then
-                    MessageBox.Show("収集器が見つかりませんでした。" & vbCrLf &
-                                    "収集器が正しく接続されているか確認して下さい。",
-                                    "確認",
-                                    MessageBoxButtons.OK,
-                                    MessageBoxIcon.Error)
-                End If
+                ReadCollector(SerialString)
             Else
                 MessageBox.Show("試験データの削除に失敗しました。" & vbCrLf &
                                 "収集器が正しく接続されているか確認して下さい。",
